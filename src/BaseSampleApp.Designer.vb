@@ -184,7 +184,7 @@ Partial Class BaseSampleApp
 		Me.Map1.CanvasColor = System.Drawing.Color.White
 		Me.Map1.Location = New System.Drawing.Point(0, 32)
 		Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Inches
-		Me.Map1.Mode = MapSuite.Winforms.ModeType.Select
+		Me.Map1.Mode = MapSuite.Winforms.ModeType.None
 		Me.Map1.Name = "Map1"
 		Me.Map1.Size = New System.Drawing.Size(928, 584)
 		Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

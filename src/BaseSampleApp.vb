@@ -156,7 +156,7 @@ Public Class BaseSampleApp
 		Select Case e.Button.Text
 			Case "ZIT"
 				e.Button.Pushed = True
-				Map1.Mode = ModeType.ZoomTo
+				Map1.Mode = ModeType.TrackZoomIn
 			Case "ZI"
 				Map1.ZoomIn(40)
 			Case "ZO"
@@ -179,7 +179,7 @@ Public Class BaseSampleApp
 			Case "P Down"
 				Map1.Pan(PanDirection.Down, 20)
 			Case "Select"
-				Map1.Mode = ModeType.Select
+				Map1.Mode = ModeType.None
 				' The Select mode is set on every click. A click on an unpushed button pushes
 				' it and deselects all shapes; a click on a pushed one releases it and selects
 				' all shapes.

@@ -99,8 +99,8 @@ Partial Class ClassBreakRenderersApp
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(200, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Unknown
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.ZoomIn
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(720, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
@@ -338,7 +338,7 @@ Partial Class ClassBreakRenderersApp
         Me.ScaleBar1.Name = "ScaleBar1"
         Me.ScaleBar1.Size = New System.Drawing.Size(392, 32)
         Me.ScaleBar1.TabIndex = 14
-        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.Unknown
+        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.MetricSystem
         '
         'ClassBreakRenderersApp
         '

@@ -20,7 +20,7 @@ Partial Public Class ClassBreakRenderersApp
         ' its output folder.
         Dim CustomLayer As New Layer("..\sampledata\usa\austin\austintracts.shp")
         ' Threshold extents are read in meters even though the map unit is feet.
-        CustomLayer.ThresholdExtentsUnit = MapLengthUnits.Meter
+        CustomLayer.ThresholdExtentsUnit = MapLengthUnits.Meters
 
         Dim th As New Threshold(10000, 0)
         Dim symbolClassBreaks As New SymbolClassBreakCollection()
@@ -100,13 +100,13 @@ Partial Public Class ClassBreakRenderersApp
                 e.Button.Pushed = True
                 Map1.Mode = ModeType.Pan
             Case "P Left"
-                Map1.Pan(PanDirection.PanLeft, 20)
+                Map1.Pan(PanDirection.Left, 20)
             Case "P Right"
-                Map1.Pan(PanDirection.PanRight, 20)
+                Map1.Pan(PanDirection.Right, 20)
             Case "P Up"
-                Map1.Pan(PanDirection.PanUp, 20)
+                Map1.Pan(PanDirection.Up, 20)
             Case "P Down"
-                Map1.Pan(PanDirection.PanDown, 20)
+                Map1.Pan(PanDirection.Down, 20)
         End Select
 
         ' This leaves at most one button pushed: the one just clicked.

@@ -102,7 +102,7 @@ Partial Class ComboQuery
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(208, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Feet
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Pointer
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(720, 352)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

@@ -80,11 +80,11 @@ Public Class ComboQuery
         Dim [type] As SpatialQueryContainment
         Dim SelectIds() As Integer
         If TypeOf Shape Is Geometry.PointShape Then
-            [type] = SpatialQueryContainment.Point_Represent_Touch
+            [type] = SpatialQueryContainment.Intersecting
         ElseIf TypeOf Shape Is Geometry.LineShape Then
-            [type] = SpatialQueryContainment.Line
+            [type] = SpatialQueryContainment.Intersecting
         ElseIf TypeOf Shape Is Geometry.BaseAreaShape Then
-            [type] = SpatialQueryContainment.Area
+            [type] = SpatialQueryContainment.Containing
         End If
         ' The text box content is passed as typed, so user edits change the attribute filter.
         SelectIds = Map1.Layers.Item(0).SpatialQuery(Shape, [type], txtSQL.Text)

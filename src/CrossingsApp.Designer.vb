@@ -88,7 +88,7 @@ Partial Class CrossingsApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(8, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Zooming
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(912, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

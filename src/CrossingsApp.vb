@@ -16,7 +16,7 @@ Public Class CrossingsApp
     Private Sub ShapesApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This replaces the designer's Meters, and the mouse readout converts positions to
         ' degrees, minutes and seconds on that basis.
-        Map1.MapUnit = MapLengthUnits.DecimalDegree
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
         Dim l As New Layer("..\sampledata\usa\texas\texascounties.shp")
         Dim t As New Threshold(4000.0, 0)
@@ -196,29 +196,29 @@ Public Class CrossingsApp
                 Map1.Pan(PanDirection.Down, 20)
             Case "Point"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawPoint
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
             Case "Line"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawLine
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackLine
             Case "MultiLine"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawLine
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackLine
             Case "Polygon"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawPolygon
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPolygon
             Case "Rectangle"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawRectangular
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackRectangle
             Case "Circle"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawCircle
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackCircle
             Case "Ellipse"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.DrawEllipse
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackEllipse
             Case "Select"
-                Map1.Mode = MapSuite.Winforms.ModeType.Zooming
+                Map1.Mode = MapSuite.Winforms.ModeType.None
                 If e.Button.Pushed Then
                     e.Button.Pushed = False
                     Map1.MapShapes.SelectAll()

@@ -9,9 +9,9 @@ Public Class CustomSymbolsApp
 	''' WithEvents lets the CustomDraw handlers below catch events from these exact instances, which
 	''' PrepareLayer puts into the renderers.
 	''' </summary>
-	Private WithEvents mCustomAreaSymbol As New AreaSymbol(StyleType.StyleMiddle)
-	Private WithEvents mCustomTextSymbol As New TextSymbol(StyleType.StyleMiddle)
-	Private WithEvents mCustomPointSymbol As New PointSymbol(PointStyleEnum.SquareImage)
+	Private WithEvents mCustomAreaSymbol As New AreaSymbol(StyleType.Custom)
+	Private WithEvents mCustomTextSymbol As New TextSymbol(StyleType.Custom)
+	Private WithEvents mCustomPointSymbol As New PointSymbol(PointStyleEnum.Custom)
 
 	Public Sub New()
 		MyBase.New()
@@ -23,7 +23,7 @@ Public Class CustomSymbolsApp
 	End Sub
 
 	Private Sub CustomSymbolsApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-		Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Kilometer
+		Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Kilometers
 		PrepareLayer(New MapSuite.Layer("..\sampledata\mexico\mexico.shp"))
 		PrepareLayer(New MapSuite.Layer("..\sampledata\mexico\cities.shp"))
 		Map1.Refresh()
@@ -31,7 +31,7 @@ Public Class CustomSymbolsApp
 
 	Private Sub PrepareLayer(ByVal Layer As MapSuite.Layer)
 		' Threshold bounds below are read in miles, while the map uses kilometres.
-		Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Mile
+		Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 		' A layer with any other name gets no thresholds but is still added.
 		Select Case Layer.ShapeName
 			Case "mexico"
@@ -170,13 +170,13 @@ Public Class CustomSymbolsApp
 				e.Button.Pushed = True
 				Map1.Mode = ModeType.Pan
 			Case "P Left"
-				Map1.Pan(PanDirection.PanLeft, 20)
+				Map1.Pan(PanDirection.Left, 20)
 			Case "P Right"
-				Map1.Pan(PanDirection.PanRight, 20)
+				Map1.Pan(PanDirection.Right, 20)
 			Case "P Up"
-				Map1.Pan(PanDirection.PanUp, 20)
+				Map1.Pan(PanDirection.Up, 20)
 			Case "P Down"
-				Map1.Pan(PanDirection.PanDown, 20)
+				Map1.Pan(PanDirection.Down, 20)
 		End Select
 		Dim button As ToolBarButton
 		For Each button In ToolBar1.Buttons

@@ -110,7 +110,7 @@ Partial Public Class DistanceQueriesApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(200, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.PointQuery
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(720, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
@@ -365,7 +365,7 @@ Partial Public Class DistanceQueriesApp
         Me.ScaleBar1.Name = "ScaleBar1"
         Me.ScaleBar1.Size = New System.Drawing.Size(392, 32)
         Me.ScaleBar1.TabIndex = 13
-        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.Metric
+        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.MetricSystem
         '
         'DistanceQueriesApp
         '

@@ -28,7 +28,7 @@ Partial Public Class DistanceQueriesApp
     ''' This stays Nothing until the first shape is finished. TypeOf on Nothing is False, so nothing
     ''' is drawn until then.
     ''' </summary>
-    Private mDistanceBaseShape As BaseShape
+    Private mDistanceBaseShape As Geometry.BaseShape
 
 #End Region
 
@@ -39,7 +39,7 @@ Partial Public Class DistanceQueriesApp
         ComboBoxUnits.SelectedIndex = 4 'setup for miles selection in the combobox
 
         'Sets the Map internal unit to kilometer
-        Map1.MapUnit = Geometry.MapLengthUnits.Kilometer
+        Map1.MapUnit = Geometry.MapLengthUnits.Kilometers
 
         ' Keep this order. DistanceQuery picks layers by index, not by name.
         PrepareLayer(New Layer("..\sampledata\usa\austin\austintracts.shp"))
@@ -73,7 +73,7 @@ Partial Public Class DistanceQueriesApp
 
             Case "austinschools"
                 T = New Threshold(400, 0)
-                SR = New SymbolRenderer(New PointSymbol(PointStyleEnum.SquareSymbol, New Pen(Color.Black, 1), New SolidBrush(Color.FromArgb(50, Color.DarkGreen)), 9))
+                SR = New SymbolRenderer(New PointSymbol(PointStyleEnum.Square, New Pen(Color.Black, 1), New SolidBrush(Color.FromArgb(50, Color.DarkGreen)), 9))
                 T.SymbolRenderers.Add(SR)
                 Layer.Thresholds.Add(T)
                 SymbolDisplayerSchool.Symbols = SR.Symbols
@@ -124,7 +124,7 @@ Partial Public Class DistanceQueriesApp
 
     Private Sub Map1_AfterMapDraw(ByVal g As Graphics) Handles Map1.AfterMapDraw
         If TypeOf (mDistanceBaseShape) Is MapSuite.Geometry.PointShape Then
-            Map1.DrawShape(CType(mDistanceBaseShape, MapSuite.Geometry.BasePointShape), New PointSymbol(PointStyleEnum.CircleSymbol, New Pen(Color.Black, 2), New SolidBrush(Color.Red), 12), g)
+            Map1.DrawShape(CType(mDistanceBaseShape, MapSuite.Geometry.BasePointShape), New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black, 2), New SolidBrush(Color.Red), 12), g)
         ElseIf TypeOf (mDistanceBaseShape) Is MapSuite.Geometry.LineShape Then
             Map1.DrawShape(CType(mDistanceBaseShape, MapSuite.Geometry.BaseLineShape), New LineSymbol(New Pen(Color.Red, 3)), g)
         ElseIf TypeOf (mDistanceBaseShape) Is MapSuite.Geometry.BaseAreaShape Then
@@ -157,7 +157,7 @@ Partial Public Class DistanceQueriesApp
         Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
-                Map1.Mode = ModeType.ZoomIn
+                Map1.Mode = ModeType.TrackZoomIn
 
             Case "ZI"
                 Map1.ZoomIn(40)

@@ -105,7 +105,7 @@ Partial Class GeometricFunctionsApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(120, 56)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Default
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(744, 520)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

@@ -245,7 +245,7 @@ Public Class GeometricFunctionsApp
             ' When the button is pushed, a click unpushes it and selects all; otherwise it pushes
             ' it and deselects all.
             Case "Select"
-                Map1.Mode = ModeType.Default
+                Map1.Mode = ModeType.None
 
                 If e.Button.Pushed Then
                     e.Button.Pushed = False

@@ -72,8 +72,8 @@ Partial Class GreatCircleApp
 		Me.Map1.CanvasBrush = Nothing
 		Me.Map1.CanvasColor = System.Drawing.Color.White
 		Me.Map1.Location = New System.Drawing.Point(88, 48)
-		Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Centimeter
-		Me.Map1.Mode = MapSuite.Winforms.ModeType.Interactive
+		Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Centimeters
+		Me.Map1.Mode = MapSuite.Winforms.ModeType.None
 		Me.Map1.Name = "Map1"
 		Me.Map1.Size = New System.Drawing.Size(832, 568)
 		Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

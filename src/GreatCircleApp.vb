@@ -13,8 +13,8 @@ Public Class GreatCircleApp
 
         ' This replaces the Centimeter unit set in the designer. It is the source unit for
         ' DistanceTo and Translate, so changing it changes the reported length and the nudge step.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meter
-        layer1.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Mile
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
+        layer1.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 
         ' These values are taken in the miles unit set on the layer just above.
         Dim threshold As MapSuite.Threshold = New MapSuite.Threshold(30000, 0)
@@ -43,18 +43,18 @@ Public Class GreatCircleApp
         Map1.MapShapes.Add(New MapSuite.PointMapShape(mPointShape2))
         Map1.MapShapes.Add(New MapSuite.LineMapShape(mMultiLine))
         ' Reports the point-to-point distance, not the length of mMultiLine.
-        StatusBar1.Panels(3).Text = "Total Length: " & CStr(mPointShape1.DistanceTo(mPointShape2, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Kilometer)) & " km"
+        StatusBar1.Panels(3).Text = "Total Length: " & CStr(mPointShape1.DistanceTo(mPointShape2, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Kilometers)) & " km"
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The result is not stored, so the move shows only if Translate changes mPointShape2
         ' itself. Here Y drops by 1; Button2 raises it by 1.
-        mPointShape2.Translate(0, -1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meter)
+        mPointShape2.Translate(0, -1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meters)
         FindGreatCircle()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        mPointShape2.Translate(0, 1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meter)
+        mPointShape2.Translate(0, 1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meters)
         FindGreatCircle()
     End Sub
 
@@ -96,7 +96,7 @@ Public Class GreatCircleApp
         Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.ZoomInWithTrackRectangle
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Map1.ZoomIn(40)
             Case "ZO"
@@ -109,7 +109,7 @@ Public Class GreatCircleApp
                 Map1.GetPreviousExtent()
             Case "PAN"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.PanWithTrackRectangle
+                Map1.Mode = MapSuite.Winforms.ModeType.Pan
             Case "P Left"
                 Map1.Pan(MapSuite.PanDirection.Left, 20)
             Case "P Right"
@@ -125,24 +125,24 @@ Public Class GreatCircleApp
                 e.Button.Pushed = True
             Case "Line"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackLineWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackLine
             Case "MultiLine"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackLineWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackLine
             Case "Polygon"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackPolygonWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPolygon
             Case "Rectangle"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackRectangleWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackRectangle
             Case "Circle"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackCircleWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackCircle
             Case "Ellipse"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackEllipseWithEditing
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackEllipse
             Case "Select"
-                Map1.Mode = MapSuite.Winforms.ModeType.Interactive
+                Map1.Mode = MapSuite.Winforms.ModeType.None
                 If e.Button.Pushed = True Then
                     e.Button.Pushed = False
                     Map1.MapShapes.SelectAll()
@@ -165,17 +165,17 @@ Public Class GreatCircleApp
     Private Sub Map1_TrackShapesDraw(ByVal X As Integer, ByVal Y As Integer, ByVal G As System.Drawing.Graphics) Handles Map1.TrackShapesDraw
         ' The first track shape with a positive area wins, in this order. A rectangle drawn for
         ' track zoom is skipped, and line length shows only when no area is positive.
-        If Map1.TrackPolygon.get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer), 2) & " sqkm"
-        ElseIf CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer) > 0 And Not Map1.TrackRectangle.ZoomTool Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer), 2) & " sqkm"
-        ElseIf CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer), 2) & " sqkm"
-        ElseIf CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).get_Area(MapSuite.Geometry.MapAreaUnits.SquareKilometer), 2) & " sqkm"
-        ElseIf Map1.TrackLine.get_Length(MapSuite.Geometry.MapLengthUnits.Kilometer) > 0 Then
+        If Map1.TrackPolygon.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Not Map1.TrackRectangle.ZoomTool Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf Map1.TrackLine.Length(MapSuite.Geometry.MapLengthUnits.Kilometers) > 0 Then
             ' The total is in kilometres but the segment in miles.
-            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.get_Length(MapSuite.Geometry.MapLengthUnits.Kilometer), 2) & " km   Segment Length: " & FormatNumber(Map1.TrackLine.get_LastSegmentLength(MapSuite.Geometry.MapLengthUnits.Mile), 2) & " mi"
+            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(MapSuite.Geometry.MapLengthUnits.Kilometers), 2) & " km   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(MapSuite.Geometry.MapLengthUnits.Miles), 2) & " mi"
         End If
     End Sub
 

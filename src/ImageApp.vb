@@ -122,7 +122,7 @@ Public Class ImageApp
             Case "ZIT"
                 e.Button.Pushed = True
                 'MAP
-                Me.Map1.Mode = ModeType.ZoomIn
+                Me.Map1.Mode = ModeType.TrackZoomIn
 
             Case "ZI"
                 '                'MAP

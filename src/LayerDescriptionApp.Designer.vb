@@ -89,7 +89,7 @@ Partial Class LayerDescriptionApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(256, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Decimaldegrees
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Normal
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(664, 344)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

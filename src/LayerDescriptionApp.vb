@@ -103,7 +103,7 @@ Public Class LayerDescriptionApp
             Case "ZIT"  'Zoom in by tracking
                 e.Button.Pushed = True
 
-                Map1.Mode = MapSuite.Winforms.ModeType.ZoomInByTracking
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
 
             Case "ZI"  'Zoom in
                 Map1.ZoomIn(40)

@@ -193,7 +193,7 @@ Partial Public Class LayerInfoApp
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(8, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Undefined
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(912, 296)

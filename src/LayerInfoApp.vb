@@ -120,16 +120,16 @@ Partial Public Class LayerInfoApp
                 Map1.Mode = MapSuite.Winforms.ModeType.Pan
 
             Case "P Left"
-                Map1.Pan(MapSuite.PanDirection.PanLeft, 20)
+                Map1.Pan(MapSuite.PanDirection.Left, 20)
 
             Case "P Right"
-                Map1.Pan(MapSuite.PanDirection.PanRight, 20)
+                Map1.Pan(MapSuite.PanDirection.Right, 20)
 
             Case "P Up"
-                Map1.Pan(MapSuite.PanDirection.PanUp, 20)
+                Map1.Pan(MapSuite.PanDirection.Up, 20)
 
             Case "P Down"
-                Map1.Pan(MapSuite.PanDirection.PanDown, 20)
+                Map1.Pan(MapSuite.PanDirection.Down, 20)
         End Select
 
         ' Every other button is released, even when the click is a one-shot command, while

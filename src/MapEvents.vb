@@ -13,7 +13,7 @@ Public Class MapEvents
     Private Sub MapEvents_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set before the layers are added. The DMS readout in MouseMove treats world coordinates
         ' as decimal degrees.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegree
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         ' A relative path resolves against the working directory, not the executable's folder.
         PrepareLayer(New MapSuite.Layer("..\sampledata\mexico\states.shp"))
         PrepareLayer(New MapSuite.Layer("..\sampledata\mexico\roads.shp"))
@@ -23,7 +23,7 @@ Public Class MapEvents
 
     Private Sub PrepareLayer(ByVal Layer As MapSuite.Layer)
         ' The threshold numbers below are read in miles.
-        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Mile
+        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
         Select Case Layer.ShapeName
             Case "states"
                 Dim t As New MapSuite.Threshold(10000, 0)
@@ -157,7 +157,7 @@ Public Class MapEvents
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackPolygon
             Case "Rectangle"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.TrackStraightRectangle
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackRectangle
             Case "Circle"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackCircle

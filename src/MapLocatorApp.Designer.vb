@@ -105,8 +105,8 @@ Partial Public Class MapLocatorApp
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(240, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meter
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Normal
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(680, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
@@ -142,8 +142,8 @@ Partial Public Class MapLocatorApp
         Me.MapLocator.CanvasBrush = Nothing
         Me.MapLocator.CanvasColor = System.Drawing.Color.White
         Me.MapLocator.Location = New System.Drawing.Point(8, 32)
-        Me.MapLocator.MapUnit = MapSuite.Geometry.MapLengthUnits.Meter
-        Me.MapLocator.Mode = MapSuite.Winforms.ModeType.Normal
+        Me.MapLocator.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
+        Me.MapLocator.Mode = MapSuite.Winforms.ModeType.None
         Me.MapLocator.Name = "MapLocator"
         Me.MapLocator.Size = New System.Drawing.Size(224, 208)
         Me.MapLocator.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

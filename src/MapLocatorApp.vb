@@ -14,7 +14,7 @@ Partial Public Class MapLocatorApp
     Private Sub MapLocatorApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This overrides the designer's Meter unit. The status bar formats pointer coordinates as
         ' DMS.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegree
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         PrepareLayer(New Layer("..\sampledata\india\indiadistricts.shp"))
         PrepareLayer(New Layer("..\sampledata\india\indiastates.shp"))
@@ -33,7 +33,7 @@ Partial Public Class MapLocatorApp
     Private Sub PrepareLayer(ByVal Layer As Layer)
 
         ' All threshold bounds in this method are in kilometers.
-        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometer
+        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometers
 
         Select Case Layer.ShapeName
             Case "indiadistricts"
@@ -69,7 +69,7 @@ Partial Public Class MapLocatorApp
 
             Case "indiacities"
                 Dim threshold As New Threshold(5000.0, 3000.0)
-                Dim renderer As New SymbolRenderer(New PointSymbol(PointStyleEnum.Ellipse, New System.Drawing.Pen(System.Drawing.Color.Black, 1), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.DarkRed)), 9))
+                Dim renderer As New SymbolRenderer(New PointSymbol(PointStyleEnum.Circle, New System.Drawing.Pen(System.Drawing.Color.Black, 1), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.DarkRed)), 9))
                 threshold.SymbolRenderers.Add(renderer)
 
                 ' Below 3000 the cities get the same points plus labels offset by -20.
@@ -92,7 +92,7 @@ Partial Public Class MapLocatorApp
 
     Private Sub PrepareMapLocator(ByVal Layer As Layer)
 
-        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometer
+        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometers
 
         Dim Threshold As New Threshold(5000, 0)
         Dim Renderer As New SymbolRenderer(New AreaSymbol(New Drawing.Pen(Color.DarkMagenta, 2), New SolidBrush(Color.LightSkyBlue)))
@@ -214,16 +214,16 @@ Partial Public Class MapLocatorApp
     Private Sub Map1_TrackShapesDraw(ByVal X As Integer, ByVal Y As Integer, ByVal G As System.Drawing.Graphics) Handles Map1.TrackShapesDraw
         ' Only the first track shape with a positive measure is reported. The zoom rectangle is
         ' skipped so that track zoom shows no area.
-        If Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareKilometer) > 0.0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareKilometer), 2) & " sqrkm"
-        ElseIf Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareKilometer) > 0.0 And Not Map1.TrackRectangle.ZoomTool Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareKilometer), 2) & " sqrkm"
-        ElseIf Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareKilometer) > 0.0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareKilometer), 2) & " sqrkm"
-        ElseIf Map1.TrackCircle.Area(MapAreaUnits.SquareKilometer) > 0.0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(Geometry.MapAreaUnits.SquareKilometer), 2) & " sqrkm"
-        ElseIf Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometer) > 0.0 Then
-            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometer), 2) & " km" & "   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(Geometry.MapLengthUnits.Kilometer), 2) & " km"
+        If Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareKilometers) > 0.0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareKilometers), 2) & " sqrkm"
+        ElseIf Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareKilometers) > 0.0 And Not Map1.TrackRectangle.ZoomTool Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareKilometers), 2) & " sqrkm"
+        ElseIf Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareKilometers) > 0.0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareKilometers), 2) & " sqrkm"
+        ElseIf Map1.TrackCircle.Area(MapAreaUnits.SquareKilometers) > 0.0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(Geometry.MapAreaUnits.SquareKilometers), 2) & " sqrkm"
+        ElseIf Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometers) > 0.0 Then
+            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometers), 2) & " km" & "   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(Geometry.MapLengthUnits.Kilometers), 2) & " km"
         End If
     End Sub
 
@@ -280,8 +280,8 @@ Partial Public Class MapLocatorApp
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackEllipse
             Case "Select"
-                Map1.Mode = Winforms.ModeType.Normal
-                MapLocator.Mode = Winforms.ModeType.Normal
+                Map1.Mode = Winforms.ModeType.None
+                MapLocator.Mode = Winforms.ModeType.None
                 ' Pushed is flipped, so successive clicks alternate between SelectAll and
                 ' DeselectAll.
                 If e.Button.Pushed = True Then

@@ -282,7 +282,7 @@ Partial Class MultipleRenderers
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(200, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Zoom
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(720, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

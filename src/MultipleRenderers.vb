@@ -152,7 +152,7 @@ Public Class MultipleRenderers
         Select Case (e.Button.Text)
             Case "ZIT"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.Track
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Map1.ZoomIn(40)
             Case "ZO"

@@ -81,7 +81,7 @@ Partial Public Class SQLApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(208, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Feet
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.ZoomIn
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(712, 304)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

@@ -119,7 +119,7 @@ Partial Class ShapeDistancesApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(216, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Inches
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.SelectShapes
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(704, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

@@ -298,7 +298,7 @@ Public Class ShapeDistancesApp
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackEllipse
             Case "Select"
-                Map1.Mode = Winforms.ModeType.SelectShapes
+                Map1.Mode = Winforms.ModeType.None
                 ' Pushed holds the state from the previous click. Select starts pushed, so the
                 ' first click selects all shapes and the next deselects them, alternating from
                 ' then on.

@@ -114,9 +114,9 @@ Public Class ShapesFromLayersApp
             If TypeOf Shape Is Geometry.BaseAreaShape Then
                 ' An area shape selects the features lying within it. A line shape selects the
                 ' features it crosses.
-                QueryType = SpatialQueryContainment.Within
+                QueryType = SpatialQueryContainment.FullyContaining
             ElseIf TypeOf Shape Is Geometry.BaseLineShape Then
-                QueryType = SpatialQueryContainment.Crosses
+                QueryType = SpatialQueryContainment.Intersecting
             End If
 
             For I As Integer = 0 To Map1.MapShapes.Count - 4
@@ -235,7 +235,7 @@ Public Class ShapesFromLayersApp
             ' Each click flips the button's pushed state and switches between selecting all map
             ' shapes and deselecting them.
             Case "Select"
-                Map1.Mode = ModeType.Select
+                Map1.Mode = ModeType.None
                 If e.Button.Pushed Then
                     e.Button.Pushed = False
                     Map1.MapShapes.SelectAll()

@@ -77,7 +77,7 @@ Partial Class ShapesFromTable
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(8, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegree
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(912, 304)

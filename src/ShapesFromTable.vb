@@ -20,7 +20,7 @@ Public Class ShapesFromTable
         Dim r As RectangleR = New RectangleR
 
         ' Overrides the DecimalDegree unit set in the designer.
-        Map1.MapUnit = MapLengthUnits.Meter
+        Map1.MapUnit = MapLengthUnits.Meters
         mLayer = New Layer("..\sampledata\usa\texas\texascounties.shp")
         Map1.CurrentExtent = mLayer.Extent
         DataGrid1.DataSource = mLayer.DataQuery("Select * from " & mLayer.ShapeName & " order by name", True)
@@ -70,7 +70,7 @@ Public Class ShapesFromTable
                 Map1.GetPreviousExtent()
             Case "PAN"
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.PanMap
+                Map1.Mode = MapSuite.Winforms.ModeType.Pan
             Case "P Left"
                 Map1.Pan(PanDirection.Left, 20)
             Case "P Right"

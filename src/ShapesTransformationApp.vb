@@ -272,7 +272,7 @@ Public Class ShapesTransformationApp
             Case "P Down"
                 Map1.Pan(PanDirection.Down, 20)
             Case "Select"
-                Map1.Mode = ModeType.Select
+                Map1.Mode = ModeType.None
                 ' Pushed is read before it is flipped. A pushed button selects all and pops up,
                 ' and an unpushed one deselects all and stays down.
                 If e.Button.Pushed Then

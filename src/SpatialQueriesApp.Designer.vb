@@ -340,7 +340,7 @@ Partial Public Class SpatialQueriesApp
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(176, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meter
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
         Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(744, 584)

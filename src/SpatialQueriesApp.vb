@@ -34,7 +34,7 @@ Partial Public Class SpatialQueriesApp
     End Sub
 
     Private Sub PrepareLayer(ByVal Layer As Layer)
-        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Mile
+        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 
         ' Names that match none of these cases still add the layer, but it has no thresholds or
         ' symbols.

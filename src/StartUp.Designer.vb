@@ -38,6 +38,7 @@ Partial Class StartUp
         Me.lnkTransformationMovie = New System.Windows.Forms.LinkLabel()
         Me.lnkCrossingMovie = New System.Windows.Forms.LinkLabel()
         Me.lnkUnion = New System.Windows.Forms.LinkLabel()
+        Me.lnkGreatCircle = New System.Windows.Forms.LinkLabel()
         Me.lnkDistance = New System.Windows.Forms.LinkLabel()
         Me.lnkInformation = New System.Windows.Forms.LinkLabel()
         Me.lnkRelationships = New System.Windows.Forms.LinkLabel()
@@ -230,6 +231,7 @@ Partial Class StartUp
         Me.grpGeometry.Controls.Add(Me.lnkTransformationMovie)
         Me.grpGeometry.Controls.Add(Me.lnkCrossingMovie)
         Me.grpGeometry.Controls.Add(Me.lnkUnion)
+        Me.grpGeometry.Controls.Add(Me.lnkGreatCircle)
         Me.grpGeometry.Controls.Add(Me.lnkDistance)
         Me.grpGeometry.Controls.Add(Me.lnkInformation)
         Me.grpGeometry.Controls.Add(Me.lnkRelationships)
@@ -307,6 +309,15 @@ Partial Class StartUp
         Me.lnkUnion.TabStop = True
         Me.lnkUnion.Text = "Union"
         Me.lnkUnion.Visible = False
+        '
+        'lnkGreatCircle
+        '
+        Me.lnkGreatCircle.Location = New System.Drawing.Point(8, 144)
+        Me.lnkGreatCircle.Name = "lnkGreatCircle"
+        Me.lnkGreatCircle.Size = New System.Drawing.Size(104, 16)
+        Me.lnkGreatCircle.TabIndex = 41
+        Me.lnkGreatCircle.TabStop = True
+        Me.lnkGreatCircle.Text = "Great Circle"
         '
         'lnkDistance
         '
@@ -778,6 +789,7 @@ Partial Class StartUp
     Friend WithEvents lnkSymbolCollectionsMovie As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkCombinationQuery As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkUnion As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkGreatCircle As System.Windows.Forms.LinkLabel
     Friend WithEvents cmdClose As System.Windows.Forms.Button
     Friend WithEvents lnkValueRendererMovie As System.Windows.Forms.LinkLabel
     Friend WithEvents lnkClassBreakRendererMovie As System.Windows.Forms.LinkLabel

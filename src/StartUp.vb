@@ -205,6 +205,12 @@ Public Class StartUp
         Return
     End Sub
 
+    Private Sub lnkGreatCircle_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkGreatCircle.LinkClicked
+        Dim frmGreatCircleApp As New GreatCircleApp
+        frmGreatCircleApp.ShowDialog()
+        Return
+    End Sub
+
     ''' <summary>
     ''' While a sample dialog is open this button cannot be reached, so closing the menu never
     ''' leaves a sample window behind.

@@ -222,7 +222,7 @@ Partial Class StreetMapApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(200, 48)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Feet
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Select
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(776, 656)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

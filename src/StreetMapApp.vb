@@ -60,9 +60,9 @@ Public Class StreetMapApp
                 SymbolDisplayerMilitary.Symbols = areaValues(0).Symbols
                 areaValues.Add(New SymbolValueRenderer.Value("edu", New AreaSymbol(New Pen(Drawing.Color.Black), New SolidBrush(Color.LightSeaGreen))))
                 SymbolDisplayerEducation.Symbols = areaValues(1).Symbols
-                areaValues.Add(New SymbolValueRenderer.Value("pri", New AreaSymbol(New Pen(Drawing.Color.Black), New TextureBrush(New Bitmap("..\sampledata\Textures\gold bar.bmp")))))
+                areaValues.Add(New SymbolValueRenderer.Value("pri", New AreaSymbol(New Pen(Drawing.Color.Black), New TextureBrush(New Bitmap("../sampledata/Textures/gold bar.bmp")))))
                 SymbolDisplayerPrivate.Symbols = areaValues(2).Symbols
-                areaValues.Add(New SymbolValueRenderer.Value("park", New AreaSymbol(New Pen(Drawing.Color.Black), New TextureBrush(New Bitmap("..\sampledata\Textures\richgreenwood.bmp")))))
+                areaValues.Add(New SymbolValueRenderer.Value("park", New AreaSymbol(New Pen(Drawing.Color.Black), New TextureBrush(New Bitmap("../sampledata/Textures/richgreenwood.bmp")))))
                 SymbolDisplayerPark.Symbols = areaValues(3).Symbols
                 areaValues.Add(New SymbolValueRenderer.Value("airport", New AreaSymbol(New Pen(Drawing.Color.Black), New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Horizontal, Color.Black, Color.SteelBlue))))
                 SymbolDisplayerAirport.Symbols = areaValues(4).Symbols
@@ -252,11 +252,11 @@ Public Class StreetMapApp
                 Dim pointsThreshold As New Threshold(100, 3.5)
                 Dim pointsValues As New SymbolValueCollection  'Sets of rules defined for a threshold
                 Dim point8ptred As New PointSymbol(PointStyleEnum.Bitmap)
-                point8ptred.BitMap = New Bitmap("..\sampledata\textures\greendot.gif")
+                point8ptred.BitMap = New Bitmap("../sampledata/Textures/greendot.gif")
                 Dim point12ptred As New PointSymbol(PointStyleEnum.Bitmap)
-                point12ptred.BitMap = New Bitmap("..\sampledata\textures\save.gif")
+                point12ptred.BitMap = New Bitmap("../sampledata/Textures/save.gif")
                 Dim pointx As New PointSymbol(PointStyleEnum.Bitmap)
-                pointx.BitMap = New Bitmap("..\sampledata\textures\greenstar.gif")
+                pointx.BitMap = New Bitmap("../sampledata/Textures/greenstar.gif")
                 pointsValues.Add(New SymbolValueRenderer.Value("retail", point8ptred))
                 ' Indexes follow insertion order: 0 retail, 1 apartments, 2 other.
                 SymbolDisplayerRetail.Symbols = pointsValues(0).Symbols
@@ -330,7 +330,7 @@ Public Class StreetMapApp
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
         ElseIf CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMeters) > 0 Then
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf Map1.TrackLine.Length(Geometry.MapLengthUnits.KilometersGeodetic) > 0 Then
+        ElseIf Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometers) > 0 Then
             StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(Geometry.MapLengthUnits.Miles), 2) & " mi" & "   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(Geometry.MapLengthUnits.Miles), 2) & " mi"
         End If
     End Sub
@@ -344,7 +344,7 @@ Public Class StreetMapApp
             Case "ZIT"
                 ' Only ZIT and PAN change Map1.Mode, so only they stay pushed.
                 e.Button.Pushed = True
-                Map1.Mode = Winforms.ModeType.ZoomInByTracking
+                Map1.Mode = Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Map1.ZoomIn(40)
             Case "ZO"

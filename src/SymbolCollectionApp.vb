@@ -14,7 +14,7 @@ Public Class SymbolCollectionApp
     Private Sub SymbolCollectionApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set the map unit to be the unit that shapefiles are projected to. This value is used 
         'when DynamicZoomPan is true to lock zoom level to certain display zoom levels.
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegree
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         'Prepare the layer
         Me.PrepareLayer(New MapSuite.Layer("..\sampledata\mexico\mexico.shp"))
@@ -126,7 +126,7 @@ Public Class SymbolCollectionApp
         Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
-                Me.Map1.Mode = MapSuite.Winforms.ModeType.ZoomInByRectangle
+                Me.Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Me.Map1.ZoomIn(40)
             Case "ZO"

@@ -143,7 +143,7 @@ Partial Public Class TrackShapesApp
         Select Case e.Button.Text
             Case "ZIT"  'track zoom in
                 e.Button.Pushed = True
-                Map1.Mode = MapSuite.Winforms.ModeType.ZoomInByTrackingRectangle
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
             Case "ZI"   'zoom in
                 Map1.ZoomIn(40)
             Case "ZO"   'zoom out
@@ -192,7 +192,7 @@ Partial Public Class TrackShapesApp
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackEllipse
             Case "Select"
-                Map1.Mode = MapSuite.Winforms.ModeType.Default
+                Map1.Mode = MapSuite.Winforms.ModeType.None
                 If e.Button.Pushed = True Then
                     e.Button.Pushed = False
                     Map1.MapShapes.SelectAll()

@@ -119,8 +119,8 @@ Partial Public Class ValueRenderersApp
         Me.Map1.CanvasBrush = Nothing
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(208, 32)
-        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegree
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.Standard
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.None
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(712, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
@@ -243,7 +243,7 @@ Partial Public Class ValueRenderersApp
         Me.ScaleBar1.Name = "ScaleBar1"
         Me.ScaleBar1.Size = New System.Drawing.Size(392, 32)
         Me.ScaleBar1.TabIndex = 11
-        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.Metric
+        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.MetricSystem
         '
         'GroupBox1
         '

@@ -28,7 +28,7 @@ Partial Public Class ValueRenderersApp
     End Sub
     Private Sub PrepareLayer(ByVal Layer As Layer)
         'Set up layer, and apply specified render to this layer.
-        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Meter
+        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Meters
 
         ' A shape name not listed here gets no threshold or renderer, but the layer is still added
         ' to the map below.
@@ -51,7 +51,7 @@ Partial Public Class ValueRenderersApp
                 ' legend entry.
                 SymbolDisplayerLake.Symbols = symbols(0).Symbols
                 'Dry Lake
-                symbols.Add(New SymbolValueRenderer.Value("Lake Dry", New AreaSymbol(New Pen(Color.FromArgb(0, 0, 0, 0)), New TextureBrush(New Bitmap("..\sampledata\Textures\rust pebbles.bmp")))))
+                symbols.Add(New SymbolValueRenderer.Value("Lake Dry", New AreaSymbol(New Pen(Color.FromArgb(0, 0, 0, 0)), New TextureBrush(New Bitmap("../sampledata/Textures/rust pebbles.bmp")))))
                 SymbolDisplayerLakeDry.Symbols = symbols(1).Symbols
                 'Intermittent Lake
                 symbols.Add(New SymbolValueRenderer.Value("Lake Intermittent", New AreaSymbol(New Pen(Color.FromArgb(0, 0, 0, 0)), New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Percent20, Color.Black, Color.LightSkyBlue))))

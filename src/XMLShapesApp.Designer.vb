@@ -92,7 +92,7 @@ Partial Class XMLShapesApp
         Me.Map1.CanvasColor = System.Drawing.Color.White
         Me.Map1.Location = New System.Drawing.Point(96, 32)
         Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Miles
-        Me.Map1.Mode = MapSuite.Winforms.ModeType.ZoomIn
+        Me.Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
         Me.Map1.Name = "Map1"
         Me.Map1.Size = New System.Drawing.Size(824, 584)
         Me.Map1.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality

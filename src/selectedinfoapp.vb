@@ -15,7 +15,7 @@ Partial Public Class SelectedInfoApp
 
     Private Sub SelectedInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'set the unit that you derived your coordinates:
-        Map1.MapUnit = MapLengthUnits.DecimalDegree
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
         ' The relative path resolves against the current working directory, not the executable's
         ' folder.
@@ -23,7 +23,7 @@ Partial Public Class SelectedInfoApp
         Dim threshold1 As New MapSuite.Threshold(100000, 0)
         Dim symbolRenderer1 As New MapSuite.SymbolRenderer(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow)))
         threshold1.SymbolRenderers.Add(symbolRenderer1)
-        layer1.ThresholdExtentsUnit = MapLengthUnits.StatuteMile
+        layer1.ThresholdExtentsUnit = MapLengthUnits.Miles
         layer1.Thresholds.Add(threshold1)
         Map1.Layers.Add(layer1)
 
@@ -50,11 +50,11 @@ Partial Public Class SelectedInfoApp
     Private Sub SpatialQuery(ByVal Shape As BaseShape)
         Dim containment As SpatialQueryContainment
         If TypeOf Shape Is PointShape Then
-            containment = SpatialQueryContainment.Inside
+            containment = SpatialQueryContainment.Contained
         ElseIf TypeOf Shape Is LineShape Then
-            containment = SpatialQueryContainment.Crossing
+            containment = SpatialQueryContainment.Intersecting
         ElseIf TypeOf Shape Is BaseAreaShape Then
-            containment = SpatialQueryContainment.IntersectOrInside
+            containment = SpatialQueryContainment.Intersecting
         End If
 
         ' A shape that is not a point, line or area leaves containment at the enum's default
@@ -83,16 +83,16 @@ Partial Public Class SelectedInfoApp
     Private Sub Map1_TrackShapesDraw(ByVal X As System.Int32, ByVal Y As System.Int32, ByVal G As System.Drawing.Graphics) Handles Map1.TrackShapesDraw
         ' Only the first tracked shape with a nonzero measure is reported, in this order, so a
         ' polygon hides the others.
-        If Map1.TrackPolygon.Area(MapAreaUnits.SquareStatuteMile) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareStatuteMile), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acre) > 0 And Map1.TrackRectangle.ZoomTool = False Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareStatuteMile), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.Acre) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareStatuteMile), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acre) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareStatuteMile), 2) & " sqrmi"
+        If Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 And Map1.TrackRectangle.ZoomTool = False Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
         ElseIf Map1.TrackLine.Length(MapLengthUnits.Feet) > 0 Then
-            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber((Map1.TrackLine.Length(MapLengthUnits.StatuteMile)), 2) & " mi   Segment Length: " & FormatNumber((Map1.TrackLine.LastSegmentLength(MapLengthUnits.StatuteMile)), 2) & " mi"
+            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber((Map1.TrackLine.Length(MapLengthUnits.Miles)), 2) & " mi   Segment Length: " & FormatNumber((Map1.TrackLine.LastSegmentLength(MapLengthUnits.Miles)), 2) & " mi"
         End If
     End Sub
 
@@ -112,7 +112,7 @@ Partial Public Class SelectedInfoApp
         Select Case e.Button.Text
             Case "ZIT"
                 e.Button.Pushed = True
-                Map1.Mode = Winforms.ModeType.ZoomInTrack
+                Map1.Mode = Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Map1.ZoomIn(40)
             Case "ZO"
