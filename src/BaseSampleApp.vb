@@ -11,7 +11,7 @@ Public Class BaseSampleApp
 	Private Sub BaseSampleApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		' Overrides the Inches unit set in the designer, and runs before any layer or shape is
 		' added.
-		Map1.MapUnit = MapLengthUnits.Feet
+		Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
 		' PrepareLayer matches on each layer's ShapeName, so a file whose name matches no Case
 		' is still added, but with no threshold.

@@ -38,8 +38,8 @@ Partial Public Class DistanceQueriesApp
         'Initializes the combobox for query units selection
         ComboBoxUnits.SelectedIndex = 4 'setup for miles selection in the combobox
 
-        'Sets the Map internal unit to kilometer
-        Map1.MapUnit = Geometry.MapLengthUnits.Kilometers
+        'Sets the Map internal unit to decimal degrees, the sample data's unit
+        Map1.MapUnit = Geometry.MapLengthUnits.DecimalDegrees
 
         ' Keep this order. DistanceQuery picks layers by index, not by name.
         PrepareLayer(New Layer("..\sampledata\usa\austin\austintracts.shp"))

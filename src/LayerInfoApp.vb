@@ -18,7 +18,7 @@ Partial Public Class LayerInfoApp
         Dim lThreshold As New MapSuite.Threshold(4000, 0) ' in this case the minimum scale is not required
         Dim lRenderer As New SymbolRenderer(New AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow)))
         lThreshold.SymbolRenderers.Add(lRenderer) ' Add renderer to container
-        lShapeFile.ThresholdExtentsUnit = MapLengthUnits.Centimeters ' Set Threshold unit
+        lShapeFile.ThresholdExtentsUnit = MapLengthUnits.Miles ' Set Threshold unit
         lShapeFile.Thresholds.Add(lThreshold)
 
         Map1.Layers.Add(lShapeFile)

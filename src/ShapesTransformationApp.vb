@@ -35,9 +35,9 @@ Public Class ShapesTransformationApp
     End Sub
 
     Private Sub ShapesApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Overrides the designer's DecimalDegrees. Centroid and Translate below take this unit, so
-        ' changing it moves the rotation centre and changes how the mile distances are converted.
-        Map1.MapUnit = Geometry.MapLengthUnits.Meters
+        ' Centroid and Translate below take this unit, so it must be the unit of the data for the
+        ' rotation centre and the mile distances to come out right.
+        Map1.MapUnit = Geometry.MapLengthUnits.DecimalDegrees
 
         'Add layer
         Dim layer As New Layer("..\sampledata\usa\texas\texascounties.shp")

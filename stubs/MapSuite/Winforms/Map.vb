@@ -83,7 +83,7 @@ Namespace MapSuite.Winforms
                 For Each l As Layer In Layers : e.ExpandToInclude(l.Extent.ToEnvelope()) : Next
                 For Each l As ImageLayer In ImageLayers : e.ExpandToInclude(l.Extent.ToEnvelope()) : Next
                 If e.IsNull Then
-                    For Each s As BaseMapShape In MapShapes : e.ExpandToInclude(CObj(s).Shape.Envelope.ToRectangleR().ToEnvelope()) : Next
+                    For Each s As BaseMapShape In MapShapes : e.ExpandToInclude(s.BaseShape.Envelope.ToRectangleR().ToEnvelope()) : Next
                 End If
                 If e.IsNull Then Return If(mExtent Is Nothing, New Geometry.RectangleR(-180, 90, 180, -90), mExtent.Copy())
                 Return Geometry.RectangleR.FromEnvelope(e)
@@ -258,7 +258,7 @@ Namespace MapSuite.Winforms
                             Dim s As BaseMapShape = MapShapes(i)
                             If s.Active AndAlso s.HitTest(p, 3 * View.Resolution) Then
                                 If s.Selected Then
-                                    mDrag = s
+                                    If s.Drageable Then mDrag = s
                                 Else
                                     s.Selected = True : Refresh()
                                 End If
@@ -283,7 +283,7 @@ Namespace MapSuite.Winforms
             Dim p As Geometry.PointR = ToWorldCoordinate(e.X, e.Y), t As TrackShape = Tracker()
             mMouse = e.Location
             If mPressed AndAlso mMode = ModeType.None AndAlso mDrag IsNot Nothing Then
-                CObj(mDrag).Shape.Translate(p.X - mLast.X, p.Y - mLast.Y, MapUnit, MapUnit) : mLast = p : Refresh()
+                mDrag.BaseShape.Translate(p.X - mLast.X, p.Y - mLast.Y, MapUnit, MapUnit) : mLast = p : Refresh()
             ElseIf mPressed AndAlso mMode = ModeType.Pan Then
                 Quick()
             ElseIf mActive IsNot Nothing AndAlso (mPressed OrElse mMode = ModeType.TrackLine OrElse mMode = ModeType.TrackPolygon) Then

@@ -37,7 +37,9 @@ Namespace MapSuite.Winforms
                 s.DrawSwatch(g, box)
             Next
             If Text <> "" Then
+                ' The first text symbol's offsets (meant for a label beside a map feature) are taken back, so the text stays inside.
                 Dim at As New PointF(If(symbolList.Count > 0, (box.Right + Width) / 2, Width / 2.0F), Height / 2.0F)
+                If textList.Count > 0 Then at = New PointF(at.X - textList(0).XOffset, at.Y - textList(0).YOffset)
                 For Each t As TextSymbol In textList
                     t.DrawText(g, Text, at, 0)
                 Next
