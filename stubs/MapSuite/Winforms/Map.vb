@@ -334,14 +334,14 @@ Namespace MapSuite.Winforms
             t.Pts.Clear() : Invalidate()
         End Sub
 
-        ' Prints the current map, as large as the page's margins allow.
+        ' Prints the current map, as large as the page's margins allow (within the page: Mono's PageBounds stay upright in landscape).
         Public ReadOnly Property PrintDocument() As Drawing.Printing.PrintDocument
             Get
                 If mPrint Is Nothing Then
                     mPrint = New Drawing.Printing.PrintDocument()
                     AddHandler mPrint.PrintPage, Sub(sender As Object, e As Drawing.Printing.PrintPageEventArgs)
                                                      Using b As Bitmap = Snapshot()
-                                                         Dim m As Rectangle = e.MarginBounds, f As Double = Math.Min(m.Width / b.Width, m.Height / b.Height)
+                                                         Dim m As Rectangle = Rectangle.Intersect(e.MarginBounds, e.PageBounds), f As Double = Math.Min(m.Width / b.Width, m.Height / b.Height)
                                                          e.Graphics.DrawImage(b, New RectangleF(m.X, m.Y, CSng(b.Width * f), CSng(b.Height * f)))
                                                      End Using
                                                  End Sub
