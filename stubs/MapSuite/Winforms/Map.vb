@@ -305,7 +305,7 @@ Namespace MapSuite.Winforms
                         Shift(r, d.X - p.X, d.Y - p.Y)
                         If moved Then CurrentExtent = r Else Invalidate()
                     Case ModeType.TrackPoint
-                        RaiseEvent FinishedTrackShape(New Geometry.PointShape(p.X, p.Y))
+                        RaiseEvent FinishedTrackShape(New Geometry.PointShape(p.X, p.Y)) : Invalidate()
                     Case ModeType.TrackZoomIn
                         mActive = Nothing
                         If moved Then
@@ -331,7 +331,7 @@ Namespace MapSuite.Winforms
             Dim s As Geometry.BaseShape = t.Build(True)
             mActive = Nothing
             If s IsNot Nothing Then RaiseEvent FinishedTrackShape(s)
-            t.Pts.Clear() : Invalidate()
+            t.Pts.Clear() : mQuick = False : Invalidate()
         End Sub
 
         ' Prints the current map, as large as the page's margins allow.
