@@ -98,6 +98,8 @@ Partial Public Class SQLApp
         Me.DataGrid1.ReadOnly = True
         Me.DataGrid1.Size = New System.Drawing.Size(912, 264)
         Me.DataGrid1.TabIndex = 21
+        ' Mono's DataGrid throws when it loses the focus before it has a data source, so it starts without it.
+        Me.DataGrid1.TabStop = False
         '
         'StatusBar1
         '
