@@ -41,7 +41,9 @@ Namespace MapSuite.Winforms
 
         Public Sub New()
             SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
-            AddHandler MapShapes.Cleared, Sub(count As Integer) RaiseEvent MapShapesCleared(count)
+            AddHandler MapShapes.Cleared, Sub(count As Integer)
+                                              RaiseEvent MapShapesCleared(count) : Invalidate()
+                                          End Sub
         End Sub
 
         Public Property MapUnit() As Geometry.MapLengthUnits
@@ -305,7 +307,7 @@ Namespace MapSuite.Winforms
                         Shift(r, d.X - p.X, d.Y - p.Y)
                         If moved Then CurrentExtent = r Else Invalidate()
                     Case ModeType.TrackPoint
-                        RaiseEvent FinishedTrackShape(New Geometry.PointShape(p.X, p.Y))
+                        RaiseEvent FinishedTrackShape(New Geometry.PointShape(p.X, p.Y)) : Invalidate()
                     Case ModeType.TrackZoomIn
                         mActive = Nothing
                         If moved Then
@@ -331,7 +333,7 @@ Namespace MapSuite.Winforms
             Dim s As Geometry.BaseShape = t.Build(True)
             mActive = Nothing
             If s IsNot Nothing Then RaiseEvent FinishedTrackShape(s)
-            t.Pts.Clear() : Invalidate()
+            t.Pts.Clear() : mQuick = False : Invalidate()
         End Sub
 
         ' Prints the current map, as large as the page's margins allow.
