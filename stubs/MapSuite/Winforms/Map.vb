@@ -41,7 +41,9 @@ Namespace MapSuite.Winforms
 
         Public Sub New()
             SetStyle(ControlStyles.OptimizedDoubleBuffer Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.ResizeRedraw, True)
-            AddHandler MapShapes.Cleared, Sub(count As Integer) RaiseEvent MapShapesCleared(count)
+            AddHandler MapShapes.Cleared, Sub(count As Integer)
+                                              RaiseEvent MapShapesCleared(count) : Invalidate()
+                                          End Sub
         End Sub
 
         Public Property MapUnit() As Geometry.MapLengthUnits
