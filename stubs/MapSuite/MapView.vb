@@ -21,7 +21,7 @@ Namespace MapSuite
             Return New PointF(CSng((x - Extent.UpperLeftX) / Extent.Width * Width), CSng((Extent.UpperLeftY - y) / Extent.Height * Height))
         End Function
 
-        Public Function ToWorld(ByVal x As Single, ByVal y As Single) As Geometry.PointR
+        Public Function ToWorld(ByVal x As Double, ByVal y As Double) As Geometry.PointR
             Return New Geometry.PointR(Extent.UpperLeftX + x / Width * Extent.Width, Extent.UpperLeftY - y / Height * Extent.Height)
         End Function
     End Class

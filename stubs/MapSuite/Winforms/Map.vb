@@ -111,7 +111,7 @@ Namespace MapSuite.Winforms
                 RaiseEvent MapNewScaleFactor(mExtent.Copy(), Width, Height, MapUnit)
             End If
             RaiseEvent ExtentChanged()
-            Invalidate()
+            mQuick = False : Invalidate()
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)
@@ -331,7 +331,7 @@ Namespace MapSuite.Winforms
             Dim s As Geometry.BaseShape = t.Build(True)
             mActive = Nothing
             If s IsNot Nothing Then RaiseEvent FinishedTrackShape(s)
-            t.Pts.Clear() : Invalidate()
+            t.Pts.Clear() : mQuick = False : Invalidate()
         End Sub
 
         ' Prints the current map, as large as the page's margins allow.
