@@ -111,7 +111,7 @@ Namespace MapSuite.Winforms
                 RaiseEvent MapNewScaleFactor(mExtent.Copy(), Width, Height, MapUnit)
             End If
             RaiseEvent ExtentChanged()
-            Invalidate()
+            mQuick = False : Invalidate()
         End Sub
 
         Protected Overrides Sub OnResize(ByVal e As EventArgs)

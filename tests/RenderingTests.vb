@@ -1,0 +1,147 @@
+' Jobs 5 to 10: the rendering windows draw their layers as their legends show.
+Public Class RenderingTests
+    ' Pixels within a small colour distance of c (smoothed lines and text never hit it exactly).
+    Private Shared Function Near(ByVal image As Bitmap, ByVal c As Color, Optional ByVal tolerance As Integer = 30) As Integer
+        Dim n As Integer
+        For x As Integer = 0 To image.Width - 1
+            For y As Integer = 0 To image.Height - 1
+                Dim p As Color = image.GetPixel(x, y)
+                If Math.Abs(CInt(p.R) - c.R) + Math.Abs(CInt(p.G) - c.G) + Math.Abs(CInt(p.B) - c.B) <= tolerance Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    ' A translucent colour over an opaque one.
+    Private Shared Function Blend(ByVal under As Color, ByVal over As Color) As Color
+        Dim a As Double = over.A / 255
+        Return Color.FromArgb(CInt(under.R + (CInt(over.R) - under.R) * a), CInt(under.G + (CInt(over.G) - under.G) * a), CInt(under.B + (CInt(over.B) - under.B) * a))
+    End Function
+
+    Private Shared Function Features(ByVal layer As Layer, Optional ByVal where As String = "") As DataRow()
+        Return layer.DataQuery("SELECT * FROM " & layer.ShapeName & where, True).Rows.Cast(Of DataRow)().ToArray()
+    End Function
+
+    ' Where a feature (its centroid) is on the map.
+    Private Shared Function At(ByVal m As Map, ByVal feature As DataRow) As Point
+        Dim c As PointShape = CType(feature("Shape"), BaseShape).Centroid()
+        Dim p As PointF = m.ToCanvasCoordinate(c.X, c.Y)
+        Return New Point(CInt(p.X), CInt(p.Y))
+    End Function
+
+    ' The class a value falls in: the colour of the first break above it, the last colour at or above the last break (the cap).
+    Private Shared Function ClassOf(ByVal value As Double, ByVal breaks As Double(), ByVal colours As Color()) As Color
+        For i As Integer = 0 To breaks.Length - 1
+            If value < breaks(i) Then Return colours(i)
+        Next
+        Return colours(breaks.Length)
+    End Function
+
+    ' The tracts inside the map, each with the colour at its centroid and the colour its field's class gives.
+    Private Shared Function TractColours(ByVal m As Map, ByVal field As String, ByVal breaks As Double(), ByVal colours As Color()) As Integer()()
+        Dim image As Bitmap = Shot(m)
+        Return Features(m.Layers(0)).Select(Function(r) New With {.P = At(m, r), .V = CDbl(r(field))}).Where(Function(t) t.P.X > 2 AndAlso t.P.Y > 2 AndAlso t.P.X < image.Width - 3 AndAlso t.P.Y < image.Height - 3).
+            Select(Function(t) New Integer() {image.GetPixel(t.P.X, t.P.Y).ToArgb(), ClassOf(t.V, breaks, colours).ToArgb()}).ToArray()
+    End Function
+
+    Private Shared ReadOnly Greens As Color() = {Color.LightGoldenrodYellow, Color.LightGreen, Color.LimeGreen, Color.Green, Color.DarkGreen}
+    Private Shared ReadOnly Rust As Color = Color.FromArgb(&HB7, &H52, &H1E)
+
+    <Fact>
+    Public Sub ValueRendererDrawsUtahWaterAndTownsAsItsLegendWithAMetricScaleBar()
+        Dim f As ValueRenderersApp = Open(Of ValueRenderersApp)()
+        Dim map As Bitmap = Shot(f.Map1), red As Color = Color.FromArgb(100, Color.Red)
+        Assert.True(CountColor(map, Color.Beige) > 10000)
+        Dim legends As SymbolDisplayer() = {f.SymbolDisplayerLake, f.SymbolDisplayerLakeDry, f.SymbolDisplayerLakeIntermittent, f.SymbolDisplayerLakeIntermittent, f.SymbolDisplayerReservoir,
+            f.SymbolDisplayerReservoirIntermittent, f.SymbolDisplayerReservoirIntermittent, f.SymbolDisplayerCanal, f.SymbolDisplayerDam, f.SymbolDisplayerStream, f.SymbolDisplayerStreamIntermittent}
+        Dim colours As Color() = {Color.LightSkyBlue, Rust, Color.LightSkyBlue, Color.Black, Color.SeaGreen, Color.SeaGreen, Color.Black, Color.DarkGreen, Color.Orange, Color.DarkBlue, Color.DarkBlue}
+        For i As Integer = 0 To legends.Length - 1
+            Assert.True(Near(Shot(legends(i)), colours(i)) > 0 AndAlso Near(map, colours(i)) > 0, legends(i).Name & " " & colours(i).Name)
+        Next
+        ' Towns: translucent red over Utah, and over the legend's white.
+        Assert.True(Near(map, Blend(Color.Beige, red), 6) > 50 AndAlso Near(Shot(f.SymbolDisplayerUrban), Blend(Color.White, red), 6) > 50)
+        ' The bar is a round number (1, 2 or 5 x 10^n) of metres; the map unit is feet.
+        Dim bar As Bitmap = Shot(f.ScaleBar1), right As Integer = Enumerable.Range(0, bar.Width).Last(Function(x) bar.GetPixel(x, 7).ToArgb() = Color.Black.ToArgb())
+        Dim meters As Double = (right - 10) * f.Map1.CurrentExtent.Width / f.Map1.ClientSize.Width * 0.3048, lead As Double = meters / 10 ^ Math.Floor(Math.Log10(meters))
+        Assert.True({1, 2, 5, 10}.Any(Function(d) Math.Abs(lead - d) < 0.03 * d), meters & " m")
+        f.Close()
+    End Sub
+
+    ' Rule: a value renderer matches the Feature text exactly ("Lake" is not "Lake Dry" or "Lake Intermittent").
+    <Fact>
+    Public Sub ValueRendererGivesEachWaterAreaTheSymbolOfItsExactFeatureText()
+        Dim f As ValueRenderersApp = Open(Of ValueRenderersApp)()
+        Dim map As Bitmap = Shot(f.Map1), fills As New Dictionary(Of String, Color()) From {
+            {"Lake", {Color.LightSkyBlue}}, {"Lake Dry", {Rust}}, {"Lake Intermittent", {Color.Black, Color.LightSkyBlue}}, {"Reservoir", {Color.SeaGreen}}, {"Reservoir Intermittent", {Color.Black, Color.SeaGreen}}}
+        Dim checkedFeatures As New HashSet(Of String)
+        For Each r As DataRow In Features(f.Map1.Layers(1))
+            Dim e As RectangleR = CType(r("Shape"), BaseShape).Envelope.ToRectangleR(), p As Point = At(f.Map1, r)
+            If e.Width / f.Map1.CurrentExtent.Width * map.Width < 9 OrElse e.Height / f.Map1.CurrentExtent.Height * map.Height < 9 Then Continue For
+            Dim seen As New HashSet(Of Integer)
+            For i As Integer = 0 To 15
+                seen.Add(map.GetPixel(p.X - 2 + i Mod 4, p.Y - 2 + i \ 4).ToArgb())
+            Next
+            Assert.True(seen.SetEquals(fills(r("Feature")).Select(Function(c) c.ToArgb())), r("NAME") & " (" & r("Feature") & ")")
+            checkedFeatures.Add(r("Feature"))
+        Next
+        Assert.Equal(5, checkedFeatures.Count)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClassBreakRendererFillsTractsInFiveClassesAsItsLegend()
+        Dim f As ClassBreakRenderersApp = Open(Of ClassBreakRenderersApp)()
+        Dim map As Bitmap = Shot(f.Map1), legends As SymbolDisplayer() = {f.SymbolDisplayer1, f.SymbolDisplayer2, f.SymbolDisplayer3, f.SymbolDisplayer4, f.SymbolDisplayer5}
+        For i As Integer = 0 To 4
+            Assert.True(CountColor(Shot(legends(i)), Greens(i)) > 20 AndAlso CountColor(map, Greens(i)) > 200, Greens(i).Name)
+        Next
+        f.Close()
+    End Sub
+
+    ' Rule: a tract takes the class of the first break above its value; at or above the 60 cap, the cap's other colour (the data hold 15, 30, 45 and 60 exactly).
+    <Fact>
+    Public Sub ClassBreakRendererTakesTheFirstBreakAboveAndTheCapAtOrAboveIt()
+        Dim f As ClassBreakRenderersApp = Open(Of ClassBreakRenderersApp)()
+        Dim values As Double() = Features(f.Map1.Layers(0)).Select(Function(r) CDbl(r("perchisp01"))).ToArray()
+        Assert.True({15.0, 30.0, 45.0, 60.0}.All(Function(v) values.Contains(v)))
+        Dim tracts As Integer()() = TractColours(f.Map1, "perchisp01", {15, 30, 45, 60}, Greens)
+        Assert.True(tracts.Length > 140)
+        Assert.All(tracts, Sub(t) Assert.Equal(Color.FromArgb(t(1)), Color.FromArgb(t(0))))
+        f.Close()
+    End Sub
+
+    ' Rows of a label's text above a city (dark pixels within 8 px across), 0 when the city has no label.
+    Private Shared Function LabelRows(ByVal image As Bitmap, ByVal p As Point) As Integer
+        Return Enumerable.Range(p.Y - 32, 28).Count(Function(y) Enumerable.Range(p.X - 8, 17).Any(Function(x) image.GetPixel(x, y).R < 90 AndAlso image.GetPixel(x, y).G < 90))
+    End Function
+
+    <Fact>
+    Public Sub LabelValueRendererLabelsCapitalsThenOtherCitiesBelow2500Km()
+        Dim f As LabelValueRenderersApp = Open(Of LabelValueRenderersApp)()
+        Dim cities As Layer = f.Map1.Layers(1), map As Bitmap = Shot(f.Map1)
+        Dim city As Func(Of String, Point) = Function(name) At(f.Map1, Features(cities, " WHERE Name = '" & name & "'")(0))
+        Assert.Equal(Color.LightGreen.ToArgb(), map.GetPixel(city("Madrid").X, city("Madrid").Y - 40).ToArgb())
+        ' Dots 10 to 18 px wide by population, orange at the centre, red at the rim.
+        Dim sizes As New Dictionary(Of String, Integer) From {{"Dublin", 10}, {"Lisbon", 12}, {"Bucharest", 14}, {"Madrid", 16}, {"London", 18}}
+        For Each c As KeyValuePair(Of String, Integer) In sizes
+            Dim p As Point = city(c.Key), dot As Color() = Enumerable.Range(p.X - 12, 25).Select(Function(x) map.GetPixel(x, p.Y)).Where(Function(x) x.R > 200 AndAlso x.G < 190 AndAlso x.B < 90).ToArray()
+            Assert.True(Math.Abs(dot.Length - c.Value) <= 1, c.Key & " dot " & dot.Length)
+            Assert.True(map.GetPixel(p.X, p.Y).G > 120 AndAlso dot.Min(Function(x) x.G) < 40, c.Key & " gradient")
+        Next
+        ' At the start view only capitals carry names.
+        Assert.All({"Madrid", "Paris", "Rome"}, Sub(name) Assert.True(LabelRows(map, city(name)) >= 10, name))
+        Assert.All({"Seville", "Marseille", "Toulouse"}, Sub(name) Assert.Equal(0, LabelRows(map, city(name))))
+        Assert.False(f.SymbolDisplayerOtherCity.Visible)
+        ' A box around Spain under 2500 km across: other cities are named too, smaller than capitals, and the Other City row shows.
+        Dim madrid As Point = city("Madrid")
+        ClickButton(f, f.ToolBar1, "ZIT") : Drag(f.Map1, madrid.X - 120, madrid.Y - 80, madrid.X + 200, madrid.Y + 80)
+        Assert.True(f.Map1.CurrentExtent.Width(MapLengthUnits.DecimalDegrees, MapLengthUnits.Kilometers) < 2500)
+        map = Shot(f.Map1)
+        Assert.InRange(LabelRows(map, city("Madrid")), 11, 14)
+        For Each name As String In {"Seville", "Marseille", "Toulouse"}
+            Assert.InRange(LabelRows(map, city(name)), 5, 10)
+        Next
+        Assert.True(f.SymbolDisplayerOtherCity.Visible AndAlso f.lblOtherCity.Visible)
+        f.Close()
+    End Sub
+End Class
