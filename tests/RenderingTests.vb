@@ -144,4 +144,56 @@ Public Class RenderingTests
         Assert.True(f.SymbolDisplayerOtherCity.Visible AndAlso f.lblOtherCity.Visible)
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub SymbolCollectionsDrawMexicoCitiesAndNamesOverBlackShadows()
+        Dim f As SymbolCollectionApp = Open(Of SymbolCollectionApp)()
+        Dim map As Bitmap = Shot(f.Map1), black As Integer = Color.Black.ToArgb()
+        Assert.True(CountColor(map, Color.LightPink) > 10000)
+        ' The shadow copy is 3 px to the lower right: its corners show beside the lower and right edges.
+        Dim corners As PointF() = CType(f.Map1.Layers(0).GetShape(1), Polygon).Parts.SelectMany(Function(ring) ring.Points).Select(Function(v) f.Map1.ToCanvasCoordinate(v.X, v.Y)).Where(Function(c) c.X >= 0 AndAlso c.Y >= 0 AndAlso c.X < map.Width - 4 AndAlso c.Y < map.Height - 4).ToArray()
+        Dim dark As Integer = corners.Count(Function(c) map.GetPixel(CInt(c.X) + 3, CInt(c.Y) + 3).GetBrightness() < 0.2)
+        Assert.True(dark > corners.Length \ 4, dark & " of " & corners.Length)
+        Dim p As Point = At(f.Map1, Features(f.Map1.Layers(1), " WHERE Name = 'Chihuahua'")(0))
+        Assert.Equal(Color.LightGreen.ToArgb(), map.GetPixel(p.X, p.Y).ToArgb())
+        Assert.Equal(black, map.GetPixel(p.X + 6, p.Y + 6).ToArgb())
+        Assert.Equal(Color.LightPink.ToArgb(), map.GetPixel(p.X - 6, p.Y - 6).ToArgb())
+        ' The name 20 px above: red over a black copy 1 px down and right.
+        Dim label As Bitmap = map.Clone(New Rectangle(p.X - 40, p.Y - 32, 80, 22), map.PixelFormat)
+        Dim shade As Integer = Enumerable.Range(0, 80 * 22).Count(Function(i) label.GetPixel(i Mod 80, i \ 80).GetBrightness() < 0.2)
+        Assert.True(CountColor(label, Color.Red) > 30 AndAlso shade > 30, shade.ToString())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CustomRendererDrawsGradientMexicoGlowingCitiesAndGradientNames()
+        Dim f As CustomSymbolsApp = Open(Of CustomSymbolsApp)()
+        Dim map As Bitmap = Shot(f.Map1), mexico As DataRow = Features(f.Map1.Layers(0))(0)
+        ' Pink in the middle fading to light green at the border, over a dark green copy.
+        Dim middle As Color = map.GetPixel(At(f.Map1, mexico).X, At(f.Map1, mexico).Y)
+        Assert.True(middle.R > middle.G AndAlso Near(map, Color.LightGreen, 40) > 1000 AndAlso CountColor(map, Color.DarkGreen) > 100, middle.ToString())
+        Dim p As Point = At(f.Map1, Features(f.Map1.Layers(1), " WHERE Name = 'Chihuahua'")(0)), dot As Color = map.GetPixel(p.X, p.Y)
+        Assert.True(dot.R > 200 AndAlso dot.G > 200 AndAlso dot.B < 100, dot.ToString())
+        ' The name above and right of the city, red at its start and green at its end.
+        Dim text As Point() = (From x In Enumerable.Range(p.X, 110) From y In Enumerable.Range(p.Y - 26, 22) Let c = map.GetPixel(x, y) Where c.B < 60 AndAlso Math.Abs(CInt(c.R) - c.G) > 60 Select New Point(x, y)).ToArray()
+        Dim first As Color = map.GetPixel(text.Min(Function(t) t.X), text.First(Function(t) t.X = text.Min(Function(u) u.X)).Y)
+        Dim last As Color = map.GetPixel(text.Max(Function(t) t.X), text.First(Function(t) t.X = text.Max(Function(u) u.X)).Y)
+        Assert.True(first.R > first.G AndAlso last.G > last.R, first.ToString() & " " & last.ToString())
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MultipleRenderersSwitchFromOwnersToRentersAndShowNumbersOnDemand()
+        Dim f As MultipleRenderers = Open(Of MultipleRenderers)()
+        Dim breaks As Double() = {20, 40, 60, 80}, rows As Control() = {f.SymbolDisplayerPartialUnits, f.SymbolDisplayerTotalUnits, f.lblPartialUnits, f.lblTotalUnits}
+        Assert.All(TractColours(f.Map1, "owner_per", breaks, Greens), Sub(t) Assert.Equal(t(1), t(0)))
+        f.RadioBtnRenter.Checked = True
+        Assert.All(TractColours(f.Map1, "renter_per", breaks, Greens), Sub(t) Assert.Equal(t(1), t(0)))
+        Assert.Equal(0, Near(Shot(f.Map1), Color.Navy))
+        f.CheckBoxNumbers.Checked = True
+        Assert.True(Near(Shot(f.Map1), Color.Navy) > 500 AndAlso rows.All(Function(c) c.Visible))
+        f.CheckBoxNumbers.Checked = False
+        Assert.True(Near(Shot(f.Map1), Color.Navy) = 0 AndAlso rows.All(Function(c) Not c.Visible))
+        f.Close()
+    End Sub
 End Class
