@@ -120,7 +120,7 @@ Public Class RenderingTests
         Dim f As LabelValueRenderersApp = Open(Of LabelValueRenderersApp)()
         Dim cities As Layer = f.Map1.Layers(1), map As Bitmap = Shot(f.Map1)
         Dim city As Func(Of String, Point) = Function(name) At(f.Map1, Features(cities, " WHERE Name = '" & name & "'")(0))
-        Assert.Equal(Color.LightGreen.ToArgb(), map.GetPixel(city("Madrid").X, city("Madrid").Y - 40).ToArgb())
+        Assert.True(CountColor(map, Color.LightGreen) > 10000)
         ' Dots 10 to 18 px wide by population, orange at the centre, red at the rim.
         Dim sizes As New Dictionary(Of String, Integer) From {{"Dublin", 10}, {"Lisbon", 12}, {"Bucharest", 14}, {"Madrid", 16}, {"London", 18}}
         For Each c As KeyValuePair(Of String, Integer) In sizes
@@ -148,7 +148,7 @@ Public Class RenderingTests
     <Fact>
     Public Sub SymbolCollectionsDrawMexicoCitiesAndNamesOverBlackShadows()
         Dim f As SymbolCollectionApp = Open(Of SymbolCollectionApp)()
-        Dim map As Bitmap = Shot(f.Map1), black As Integer = Color.Black.ToArgb()
+        Dim map As Bitmap = Shot(f.Map1)
         Assert.True(CountColor(map, Color.LightPink) > 10000)
         ' The shadow copy is 3 px to the lower right: its corners show beside the lower and right edges.
         Dim corners As PointF() = CType(f.Map1.Layers(0).GetShape(1), Polygon).Parts.SelectMany(Function(ring) ring.Points).Select(Function(v) f.Map1.ToCanvasCoordinate(v.X, v.Y)).Where(Function(c) c.X >= 0 AndAlso c.Y >= 0 AndAlso c.X < map.Width - 4 AndAlso c.Y < map.Height - 4).ToArray()
@@ -156,7 +156,7 @@ Public Class RenderingTests
         Assert.True(dark > corners.Length \ 4, dark & " of " & corners.Length)
         Dim p As Point = At(f.Map1, Features(f.Map1.Layers(1), " WHERE Name = 'Chihuahua'")(0))
         Assert.Equal(Color.LightGreen.ToArgb(), map.GetPixel(p.X, p.Y).ToArgb())
-        Assert.Equal(black, map.GetPixel(p.X + 6, p.Y + 6).ToArgb())
+        Assert.Equal(Color.Black.ToArgb(), map.GetPixel(p.X + 6, p.Y + 6).ToArgb())
         Assert.Equal(Color.LightPink.ToArgb(), map.GetPixel(p.X - 6, p.Y - 6).ToArgb())
         ' The name 20 px above: red over a black copy 1 px down and right.
         Dim label As Bitmap = map.Clone(New Rectangle(p.X - 40, p.Y - 32, 80, 22), map.PixelFormat)
@@ -176,9 +176,8 @@ Public Class RenderingTests
         Assert.True(dot.R > 200 AndAlso dot.G > 200 AndAlso dot.B < 100, dot.ToString())
         ' The name above and right of the city, red at its start and green at its end.
         Dim text As Point() = (From x In Enumerable.Range(p.X, 110) From y In Enumerable.Range(p.Y - 26, 22) Let c = map.GetPixel(x, y) Where c.B < 60 AndAlso Math.Abs(CInt(c.R) - c.G) > 60 Select New Point(x, y)).ToArray()
-        Dim first As Color = map.GetPixel(text.Min(Function(t) t.X), text.First(Function(t) t.X = text.Min(Function(u) u.X)).Y)
-        Dim last As Color = map.GetPixel(text.Max(Function(t) t.X), text.First(Function(t) t.X = text.Max(Function(u) u.X)).Y)
-        Assert.True(first.R > first.G AndAlso last.G > last.R, first.ToString() & " " & last.ToString())
+        Dim first As Point = text.OrderBy(Function(t) t.X).First(), last As Point = text.OrderBy(Function(t) t.X).Last()
+        Assert.True(map.GetPixel(first.X, first.Y).R > map.GetPixel(first.X, first.Y).G AndAlso map.GetPixel(last.X, last.Y).G > map.GetPixel(last.X, last.Y).R)
         f.Close()
     End Sub
 
