@@ -21,7 +21,7 @@ Public Class GeometryTests
             Click(map, xy(i), xy(i + 1))
         Next
         Dim p As Point = Px(map, xy(xy.Length - 2), xy(xy.Length - 1))
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 2, p.X, p.Y, 0)})
+        Mouse(map, "double", p.X, p.Y)
     End Sub
 
     Private Shared Sub DragWorld(ByVal map As Map, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)

@@ -26,13 +26,16 @@ Public Module Harness
         GetType(ToolBar).GetMethod("OnButtonClick", Flags).Invoke(toolBar, New Object() {New ToolBarButtonClickEventArgs(button)})
     End Sub
 
-    ' Mouse input on a control, as Windows Forms raises it: "down", "move", "up", "double".
+    ' Mouse input on a control, as Windows Forms raises it: "down", "move", "up", and "double", the second
+    ' press and release of a double click.
     Public Sub Mouse(ByVal control As Control, ByVal kind As String, ByVal x As Integer, ByVal y As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left)
         Dim e As New MouseEventArgs(button, If(kind = "double", 2, 1), x, y, 0)
-        Dim name As String = If(kind = "down", "OnMouseDown", If(kind = "move", "OnMouseMove", If(kind = "up", "OnMouseUp", "OnMouseDoubleClick")))
-        If kind = "up" Then GetType(Control).GetMethod("OnClick", Flags).Invoke(control, New Object() {EventArgs.Empty})
-        GetType(Control).GetMethod(name, Flags).Invoke(control, New Object() {e})
-        If kind = "double" Then GetType(Control).GetMethod("OnDoubleClick", Flags).Invoke(control, New Object() {EventArgs.Empty})
+        Dim raise = Sub(name As String, args As EventArgs) GetType(Control).GetMethod(name, Flags).Invoke(control, New Object() {args})
+        If kind = "down" OrElse kind = "double" Then raise("OnMouseDown", e)
+        If kind = "move" Then raise("OnMouseMove", e)
+        If kind = "double" Then raise("OnDoubleClick", EventArgs.Empty) : raise("OnMouseDoubleClick", e)
+        If kind = "up" Then raise("OnClick", EventArgs.Empty)
+        If kind = "up" OrElse kind = "double" Then raise("OnMouseUp", e)
     End Sub
 
     Public Sub Drag(ByVal control As Control, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)

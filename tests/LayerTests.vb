@@ -24,12 +24,7 @@ Public Class LayerTests
     Private Shared Sub Click(ByVal map As Map, ByVal w As Double(), Optional ByVal twice As Boolean = False)
         Dim p As Point = Px(map, w(0), w(1))
         Mouse(map, "move", p.X, p.Y)
-        If twice Then
-            GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, New Object() {New MouseEventArgs(MouseButtons.Left, 2, p.X, p.Y, 0)})
-        Else
-            Mouse(map, "down", p.X, p.Y)
-        End If
-        Mouse(map, "up", p.X, p.Y)
+        If twice Then Mouse(map, "double", p.X, p.Y) Else Mouse(map, "down", p.X, p.Y) : Mouse(map, "up", p.X, p.Y)
     End Sub
 
     Private Shared Sub DragWorld(ByVal map As Map, ByVal a As Double(), ByVal b As Double())

@@ -96,7 +96,7 @@ Public Class MapWindowTests
             Dim world As String() = panels(1).Text.Split(" "c)
             Assert.True(world(0) = "X:" AndAlso world(3) = "Y:" AndAlso Math.Abs(CDbl(world(1)) - x) + Math.Abs(CDbl(world(4)) - y) < r.Width * 0.000001, t.Name & " shows " & panels(1).Text)
             ' The windows on plain (not degree) maps leave the DMS panel out.
-            If Not "GeometricFunctionsApp TrackShapesApp XMLShapesApp".Contains(t.Name) Then Assert.Equal(Dms(x, "W", "E") & "  " & Dms(y, "S", "N"), panels(0).Text)
+            If Not "GeometricFunctionsApp TrackShapesApp XMLShapesApp".Contains(t.Name) Then Assert.Equal(Dms(CDbl(world(1)), "W", "E") & "  " & Dms(CDbl(world(4)), "S", "N"), panels(0).Text)
             f.Close()
         Next
         ' While a rectangle 200 by 100 pixels is tracked, the info panel gives its area in square miles.

@@ -19,9 +19,7 @@ Public Class MiscTests
 
     ' A double click: the second press comes with Clicks = 2, as Windows Forms raises it.
     Private Shared Sub DoubleClick(ByVal map As Map, ByVal x As Integer, ByVal y As Integer)
-        Mouse(map, "down", x, y) : Mouse(map, "up", x, y)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(map, New Object() {New MouseEventArgs(MouseButtons.Left, 2, x, y, 0)})
-        Mouse(map, "up", x, y)
+        Mouse(map, "down", x, y) : Mouse(map, "up", x, y) : Mouse(map, "double", x, y)
     End Sub
 
     Private Shared Sub Click(ByVal map As Map, ByVal x As Integer, ByVal y As Integer)
