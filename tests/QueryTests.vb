@@ -46,17 +46,19 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Job 25: schools within 4 miles (6437 m) of (-97.74, 30.17) are 4, within 4 km 2 (no school within 600 m of either).
+    ' Job 25: schools within 5 miles of (-97.74, 30.17) are 7 (the next is 5.29 mi away to the south-east, 4.90 if
+    ' degrees of latitude were taken as degrees of longitude), within 4 km 2.
     <Fact>
     Public Sub DistanceQuerySelectsWithinTypedDistanceInChosenUnit()
         Dim form As DistanceQueriesApp = Open(Of DistanceQueriesApp)()
         form.RadioButtonSchools.Checked = True
-        form.txtBoxDistance.Text = "4"
+        form.txtBoxDistance.Text = "5"
         ClickButton(form, form.ToolBar1, "Point")
         Dim p As PointF = form.Map1.ToCanvasCoordinate(-97.74, 30.17)
         Mouse(form.Map1, "down", CInt(p.X), CInt(p.Y))
         Mouse(form.Map1, "up", CInt(p.X), CInt(p.Y))
-        Assert.Equal("4 austinschools(s) selected.", Status(form.StatusBar1))
+        Assert.Equal("7 austinschools(s) selected.", Status(form.StatusBar1))
+        form.txtBoxDistance.Text = "4"
         form.ComboBoxUnits.SelectedIndex = 6
         form.RadioButtonTracts.Checked = True
         form.RadioButtonSchools.Checked = True

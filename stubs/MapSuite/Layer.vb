@@ -175,9 +175,7 @@ Namespace MapSuite
         ' Records whose shortest distance to the shape is at most distance (in unit).
         Public Function QueryByDistance(ByVal shape As Geometry.BaseShape, ByVal distance As Double, ByVal unit As Geometry.MapLengthUnits) As Integer()
             If shape Is Nothing Then Return Nothing
-            Dim q As NetTopologySuite.Geometries.Geometry = shape.ToGeometry()
-            Dim d As Double = Geometry.Units.ConvertLength(distance, unit, MapUnit, q.EnvelopeInternal.Centre.Y)
-            Return Matching(Function(f) q.IsWithinDistance(f, d))
+            Return Matching(Function(f) shape.DistanceTo(Geometry.BaseShape.FromGeometry(f), MapUnit, unit) <= distance)
         End Function
 
         ' Records meeting a rectangle of the canvas showing extent at width by height pixels.

@@ -51,9 +51,6 @@ Namespace MapSuite.Geometry
         Public X As Double
         Public Y As Double
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal x As Double, ByVal y As Double)
             Me.X = x : Me.Y = y
         End Sub
@@ -87,13 +84,6 @@ Namespace MapSuite.Geometry
         Public ReadOnly Property Height() As Double
             Get
                 Return UpperLeftY - LowerRightY
-            End Get
-        End Property
-
-        Public ReadOnly Property Height(ByVal mapUnit As MapLengthUnits, ByVal unit As MapLengthUnits) As Double
-            Get
-                If mapUnit = MapLengthUnits.DecimalDegrees Then Return ConvertLength((UpperLeftY - LowerRightY) * DegreeMeters, MapLengthUnits.Meters, unit, 0)
-                Return ConvertLength(UpperLeftY - LowerRightY, mapUnit, unit, 0)
             End Get
         End Property
 

@@ -5,7 +5,6 @@ Namespace MapSuite.Winforms
 
         Public Enum BorderStyle
             None
-            FixedSingle
         End Enum
 
         Public Property Symbols As SymbolCollection = New SymbolCollection()
@@ -29,8 +28,6 @@ Namespace MapSuite.Winforms
             g.Clear(CanvasColor)
             g.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
             Dim symbolList As List(Of Symbol) = Symbols.Cast(Of Symbol)().ToList(), textList As List(Of TextSymbol) = TextSymbols.Cast(Of TextSymbol)().ToList()
-            If Symbol IsNot Nothing Then symbolList.Add(Symbol)
-            If TextSymbol IsNot Nothing Then textList.Add(TextSymbol)
             Dim box As New RectangleF(4, 4, Width - 8, Height - 8)
             If Text <> "" AndAlso symbolList.Count > 0 Then box.Width = Math.Min(box.Width, box.Height)
             For Each s As Symbol In symbolList
@@ -44,7 +41,6 @@ Namespace MapSuite.Winforms
                     t.DrawText(g, Text, at, 0)
                 Next
             End If
-            If Border <> BorderStyle.None Then g.DrawRectangle(Pens.Black, 0, 0, Width - 1, Height - 1)
             MyBase.OnPaint(e)
         End Sub
     End Class
