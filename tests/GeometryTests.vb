@@ -5,11 +5,7 @@
 Public Class GeometryTests
     Private Const Mile As Double = 1609.344, DegreeMeters As Double = 111319.49
 
-    ' The screen position of a world point, and a click there.
-    Private Shared Function Px(ByVal map As Map, ByVal x As Double, ByVal y As Double) As Point
-        Return Point.Round(map.ToCanvasCoordinate(x, y))
-    End Function
-
+    ' A click at a world point.
     Private Shared Sub Click(ByVal map As Map, ByVal x As Double, ByVal y As Double)
         Dim p As Point = Px(map, x, y)
         Mouse(map, "down", p.X, p.Y) : Mouse(map, "up", p.X, p.Y)
@@ -22,11 +18,6 @@ Public Class GeometryTests
         Next
         Dim p As Point = Px(map, xy(xy.Length - 2), xy(xy.Length - 1))
         Mouse(map, "double", p.X, p.Y)
-    End Sub
-
-    Private Shared Sub DragWorld(ByVal map As Map, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
-        Dim a As Point = Px(map, x1, y1), b As Point = Px(map, x2, y2)
-        Drag(map, a.X, a.Y, b.X, b.Y)
     End Sub
 
     Private Shared Function Field(ByVal form As Form, ByVal name As String) As Object

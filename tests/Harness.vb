@@ -45,6 +45,16 @@ Public Module Harness
         Mouse(control, "up", x2, y2)
     End Sub
 
+    ' The canvas pixel of a world point on the map, and a drag between two world points.
+    Public Function Px(ByVal map As Map, ByVal x As Double, ByVal y As Double) As Point
+        Return Point.Round(map.ToCanvasCoordinate(x, y))
+    End Function
+
+    Public Sub DragWorld(ByVal map As Map, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
+        Dim a As Point = Px(map, x1, y1), b As Point = Px(map, x2, y2)
+        Drag(map, a.X, a.Y, b.X, b.Y)
+    End Sub
+
     ' What the control shows on screen.
     Public Function Shot(ByVal control As Control) As Bitmap
         Dim image As New Bitmap(control.Width, control.Height)

@@ -1,12 +1,7 @@
 ' Jobs 18-23: the layer windows. Texas counties lie on a grid of 0.54 by 0.47 degree cells from (-106.7, 25.8);
 ' record numbers below are read off that grid (sampledata/usa/texas/texascounties).
 Public Class LayerTests
-    ' Canvas pixel of a world point, and the world centre of grid cell (i, j).
-    Private Shared Function Px(ByVal map As Map, ByVal x As Double, ByVal y As Double) As Point
-        Dim p As PointF = map.ToCanvasCoordinate(x, y)
-        Return New Point(CInt(p.X), CInt(p.Y))
-    End Function
-
+    ' The world centre of grid cell (i, j).
     Private Shared Function Centre(ByVal i As Integer, ByVal j As Integer) As Double()
         Return New Double() {-106.7 + 0.54 * (i + 0.5), 25.8 + 0.47 * (j + 0.5)}
     End Function
@@ -28,8 +23,7 @@ Public Class LayerTests
     End Sub
 
     Private Shared Sub DragWorld(ByVal map As Map, ByVal a As Double(), ByVal b As Double())
-        Dim p As Point = Px(map, a(0), a(1)), q As Point = Px(map, b(0), b(1))
-        Drag(map, p.X, p.Y, q.X, q.Y)
+        Harness.DragWorld(map, a(0), a(1), b(0), b(1))
     End Sub
 
     Private Shared Function Ids(ByVal layer As Layer) As Integer()

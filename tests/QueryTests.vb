@@ -5,11 +5,6 @@ Public Class QueryTests
         Return bar.Panels(3).Text
     End Function
 
-    Private Shared Sub DragWorld(ByVal map As Map, ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double)
-        Dim a As PointF = map.ToCanvasCoordinate(x1, y1), b As PointF = map.ToCanvasCoordinate(x2, y2)
-        Drag(map, CInt(a.X), CInt(a.Y), CInt(b.X), CInt(b.Y))
-    End Sub
-
     ' Job 24: a rectangle over counties 10-12 by 11-12 (cut into their neighbours), then Intersecting, then the cities.
     <Fact>
     Public Sub SpatialQuerySelectsByTrackedShapeRuleAndLayer()
