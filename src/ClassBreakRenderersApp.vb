@@ -14,13 +14,13 @@ Partial Public Class ClassBreakRenderersApp
 #Region "#Complementary Methods"
 
     Private Sub ClassBreakRenderersApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Map1.MapUnit = MapLengthUnits.Feet
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
         ' This relative path resolves against the working directory, so the app must start from
         ' its output folder.
         Dim CustomLayer As New Layer("..\sampledata\usa\austin\austintracts.shp")
-        ' Threshold extents are read in meters even though the map unit is feet.
-        CustomLayer.ThresholdExtentsUnit = MapLengthUnits.Meters
+        ' Threshold extents are read in kilometers; the map unit is the data's decimal degrees.
+        CustomLayer.ThresholdExtentsUnit = MapLengthUnits.Kilometers
 
         Dim th As New Threshold(10000, 0)
         Dim symbolClassBreaks As New SymbolClassBreakCollection()

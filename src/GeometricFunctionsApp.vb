@@ -278,11 +278,16 @@ Public Class GeometricFunctionsApp
 
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
+            FileSystem.Kill("..\sampledata\tempxml\*.xml")
+            Map1.MapShapes.Clear()
+            Map1.Refresh()
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub btnClear1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClear1.Click
+        Map1.MapShapes.Clear()
+        Map1.Refresh()
     End Sub
 
     Private Sub btnLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnLoad.Click

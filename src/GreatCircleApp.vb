@@ -11,9 +11,9 @@ Public Class GreatCircleApp
         'Create an instance of a layer
         layer1 = New MapSuite.Layer("..\sampledata\world\cntry02.shp")
 
-        ' This replaces the Centimeter unit set in the designer. It is the source unit for
-        ' DistanceTo and Translate, so changing it changes the reported length and the nudge step.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
+        ' This replaces the Centimeter unit set in the designer. It is the data's unit and the source
+        ' unit for DistanceTo and Translate; the nudge buttons move point 2 by one of it.
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         layer1.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 
         ' These values are taken in the miles unit set on the layer just above.
@@ -49,12 +49,12 @@ Public Class GreatCircleApp
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The result is not stored, so the move shows only if Translate changes mPointShape2
         ' itself. Here Y drops by 1; Button2 raises it by 1.
-        mPointShape2.Translate(0, -1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meters)
+        mPointShape2.Translate(0, -1, Map1.MapUnit, Map1.MapUnit)
         FindGreatCircle()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        mPointShape2.Translate(0, 1, Map1.MapUnit, MapSuite.Geometry.MapLengthUnits.Meters)
+        mPointShape2.Translate(0, 1, Map1.MapUnit, Map1.MapUnit)
         FindGreatCircle()
     End Sub
 

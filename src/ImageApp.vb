@@ -36,7 +36,7 @@ Public Class ImageApp
         drinkingWaterLayer = New Layer("..\sampledata\usa\unionspring\unionspringroads.shp")
 
         'Apply thematics and styles to the roads layer
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Feet
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         Map1.ImageLayers.Add(New ImageLayer("..\sampledata\usa\unionspring\doqq_cir_unionsprg_ny.tif"))
 
         drinkingWaterLayer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles

@@ -6,9 +6,9 @@ Public Class ShapesFromLayersApp
     Inherits System.Windows.Forms.Form
 
     Private Sub ShapesFromLayers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The status bar labels lengths as mi and areas as sqrmi. Keep this unit and those labels
-        ' in step. This also replaces the unit set in the designer.
-        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Miles
+        ' The data's unit; the track shapes measure in it and report miles and square miles, as the
+        ' status bar labels them.
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         'Prepare Layer
         PrepareLayer(New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp"))

@@ -23,7 +23,7 @@ Partial Public Class SpatialQueriesApp
 
     Private Sub SpatialQueriesApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This overrides the Meter unit set in the designer.
-        Map1.MapUnit = Geometry.MapLengthUnits.Feet
+        Map1.MapUnit = Geometry.MapLengthUnits.DecimalDegrees
         PrepareLayer(New Layer("..\sampledata\usa\texas\texascounties.shp"))
         PrepareLayer(New Layer("..\sampledata\usa\texas\texasroads.shp"))
         PrepareLayer(New Layer("..\sampledata\usa\texas\texascities.shp"))

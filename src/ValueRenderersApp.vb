@@ -15,8 +15,8 @@ Partial Public Class ValueRenderersApp
 
     Private Sub ValueRenderersApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' This replaces the DecimalDegree unit set in the designer.
-        Map1.MapUnit = Geometry.MapLengthUnits.Feet
+        ' The data's unit, as the designer also sets it.
+        Map1.MapUnit = Geometry.MapLengthUnits.DecimalDegrees
 
         'Preparing the layer, and apply specified render to specified layer.
         PrepareLayer(New Layer("..\sampledata\usa\utah\utahstate.shp"))
@@ -28,7 +28,7 @@ Partial Public Class ValueRenderersApp
     End Sub
     Private Sub PrepareLayer(ByVal Layer As Layer)
         'Set up layer, and apply specified render to this layer.
-        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Meters
+        Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometers
 
         ' A shape name not listed here gets no threshold or renderer, but the layer is still added
         ' to the map below.

@@ -256,6 +256,15 @@ Public Class GeometryTests
             form.btnOverlap.PerformClick()
             Assert.Equal(overlap, CType(Field(form, "mResultPolygon"), Polygon).Area(MapLengthUnits.Kilometers, MapAreaUnits.SquareKilometers), 6)
             Assert.IsType(Of StraightRectangle)(CType(form.Map1.MapShapes(0), AreaMapShape).Shape)
+            ' The upper Clear empties the map shapes and keeps the files; Delete removes the files too.
+            form.btnClear1.PerformClick()
+            Assert.Equal(0, form.Map1.MapShapes.Count)
+            Assert.Equal(3, saved().Length)
+            form.btnLoad.PerformClick()
+            Assert.Equal(1, form.Map1.MapShapes.Count)
+            form.btnDelete.PerformClick()
+            Assert.Equal(0, form.Map1.MapShapes.Count)
+            Assert.Empty(saved())
         Finally
             For Each f As String In saved()
                 IO.File.Delete(f)
@@ -272,8 +281,10 @@ Public Class GeometryTests
         Assert.Contains(route().Parts.SelectMany(Function(l) l.Points), Function(q) Math.Abs(q.X - 18.1602) < 0.001 AndAlso Math.Abs(q.Y - 50.6112) < 0.001)
         Dim mid As Point = Px(form.Map1, 18.1602, 50.6112), image As Bitmap = Shot(form.Map1)
         Assert.Contains((From dx In {-1, 0, 1} From dy In {-1, 0, 1} Select image.GetPixel(mid.X + dx, mid.Y + dy)), Function(c) c.B > 200 AndAlso c.R < 60)
+        ' The distance from (3, 47) to (35, 52), laid flat at their mean latitude: about 2,360 km.
         Dim status As String = form.StatusBar1.Panels(3).Text
         Assert.StartsWith("Total Length: ", status)
+        Assert.InRange(CDbl(status.Split(" "c)(2)), 2360 * 0.99, 2360 * 1.01)
         Dim paints As Integer
         AddHandler form.Map1.Paint, Sub() paints += 1
         form.Button1.PerformClick()

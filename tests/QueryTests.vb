@@ -10,7 +10,13 @@ Public Class QueryTests
     Public Sub SpatialQuerySelectsByTrackedShapeRuleAndLayer()
         Dim form As SpatialQueriesApp = Open(Of SpatialQueriesApp)()
         ClickButton(form, form.ToolBar1, "Rectangle")
-        DragWorld(form.Map1, -101.38, 32.0, -99.46, 30.83)
+        Dim a As Point = Px(form.Map1, -101.38, 32.0), b As Point = Px(form.Map1, -99.46, 30.83)
+        Mouse(form.Map1, "down", a.X, a.Y) : Mouse(form.Map1, "move", b.X, b.Y) : Application.DoEvents()
+        ' While tracked, its area in square miles: degrees squared times 111.32 km squared times cos(mean latitude).
+        Dim p As PointR = form.Map1.ToWorldCoordinate(a.X, a.Y), q As PointR = form.Map1.ToWorldCoordinate(b.X, b.Y)
+        Dim sqmi As Double = (q.X - p.X) * (p.Y - q.Y) * 111.31949 ^ 2 * Math.Cos((p.Y + q.Y) / 2 * Math.PI / 180) / 1.609344 ^ 2
+        Assert.Equal("Area: " & FormatNumber(sqmi, 2) & " sqrmi", Status(form.StatusBar1))
+        Mouse(form.Map1, "up", b.X, b.Y)
         Assert.Equal("6 texascounties(s) selected.", Status(form.StatusBar1))
         Dim top As PointF = form.Map1.ToCanvasCoordinate(-100.42, 32.0)
         Dim image As Bitmap = Shot(form.Map1)

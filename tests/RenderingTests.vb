@@ -60,10 +60,12 @@ Public Class RenderingTests
         Next
         ' Towns: translucent red over Utah, and over the legend's white.
         Assert.True(Near(map, Blend(Color.Beige, red), 6) > 50 AndAlso Near(Shot(f.SymbolDisplayerUrban), Blend(Color.White, red), 6) > 50)
-        ' The bar is a round number (1, 2 or 5 x 10^n) of metres; the map unit is feet.
+        ' The bar is a round number (1, 2 or 5 x 10^n) of tens or hundreds of kilometres: the map's width in degrees, a
+        ' degree 111.32 km times cos(mean latitude).
         Dim bar As Bitmap = Shot(f.ScaleBar1), right As Integer = Enumerable.Range(0, bar.Width).Last(Function(x) bar.GetPixel(x, 7).ToArgb() = Color.Black.ToArgb())
-        Dim meters As Double = (right - 10) * f.Map1.CurrentExtent.Width / f.Map1.ClientSize.Width * 0.3048, lead As Double = meters / 10 ^ Math.Floor(Math.Log10(meters))
-        Assert.True({1, 2, 5, 10}.Any(Function(d) Math.Abs(lead - d) < 0.03 * d), meters & " m")
+        Dim e As RectangleR = f.Map1.CurrentExtent, cos As Double = Math.Cos((e.UpperLeftY + e.LowerRightY) / 2 * Math.PI / 180)
+        Dim km As Double = (right - 10) * e.Width / f.Map1.ClientSize.Width * 111.31949 * cos, lead As Double = km / 10 ^ Math.Floor(Math.Log10(km))
+        Assert.True(km >= 10 AndAlso km < 1000 AndAlso {1, 2, 5, 10}.Any(Function(d) Math.Abs(lead - d) < 0.03 * d), km & " km")
         f.Close()
     End Sub
 
