@@ -154,6 +154,7 @@ Public Class ComboQuery
                 Map1.Mode = Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackLine

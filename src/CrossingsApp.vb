@@ -199,6 +199,7 @@ Public Class CrossingsApp
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackLine

@@ -79,14 +79,17 @@ Public Class CustomSymbolsApp
 
 			g.FillPolygon(pthGrBrush, polygon)
 
-			' A new brush is made per ring, so each is disposed before the next.
+			' A new brush and path are made per ring, so each is disposed before the next.
 			pthGrBrush.Dispose()
+			gPath.Dispose()
 
 		Next polygon
 
 	End Sub
 
 	Private Sub mCustomTextSymbol_CustomDraw(ByVal g As Graphics, ByVal PointFArray As System.Collections.ArrayList, ByVal X As Single, ByVal Y As Single, ByVal TextSymbol As TextSymbol, ByVal Text As String) Handles mCustomTextSymbol.CustomDraw
+		' An empty name measures zero wide, which no gradient brush takes.
+		If Text = "" Then Exit Sub
 		Dim sizeEmptySpace As New SizeF
 		Dim fmt As New StringFormat()
 		fmt.Alignment = StringAlignment.Far
@@ -107,6 +110,8 @@ Public Class CustomSymbolsApp
 		g.DrawString(Text, stringFont, brush, stringBounds, fmt)
 
 		brush.Dispose()
+		stringFont.Dispose()
+		fmt.Dispose()
 
 	End Sub
 
@@ -139,6 +144,7 @@ Public Class CustomSymbolsApp
 		g.FillEllipse(pthGrBrush, rect)
 
 		pthGrBrush.Dispose()
+		gPath.Dispose()
 
 
 	End Sub

@@ -87,6 +87,8 @@ Partial Public Class DistanceQueriesApp
         Dim CurrentLayer As Layer
         Dim Ids() As Integer
 
+        ' The query waits for a number in the distance box.
+        If Not IsNumeric(txtBoxDistance.Text) Then Exit Sub
         For Each MapLayer As Layer In Map1.Layers
             ' Clears selections on every layer so that only the current layer's results stay
             ' highlighted.
@@ -104,8 +106,7 @@ Partial Public Class DistanceQueriesApp
             ' queries.
             CurrentLayer = Map1.Layers(LayerIndex)
             ' The unit is the combo box's list position, so the order of ComboBoxUnits items
-            ' decides the unit. CDbl throws InvalidCastException when the distance box is empty or
-            ' not numeric.
+            ' decides the unit.
             Ids = CurrentLayer.QueryByDistance(mDistanceBaseShape, _
                                                CDbl(txtBoxDistance.Text), _
                                                ComboBoxUnits.SelectedIndex)
@@ -196,6 +197,7 @@ Partial Public Class DistanceQueriesApp
 
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = ModeType.TrackPoint
 
             Case "Line"
                 e.Button.Pushed = True

@@ -54,6 +54,7 @@ Public Class GeometricFunctionsApp
     End Sub
 
     Private Sub btnUnion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnUnion.Click
+        If mPolygon1 Is Nothing Then Exit Sub
 
         mMultiPoint = mPolygon1.GetUnionMultiPoint(mPolygon2)
         Map1.RefreshDynamic()
@@ -65,6 +66,7 @@ Public Class GeometricFunctionsApp
     ''' mEllipse, mStraightRectangle. If none is set, mResultPolygon keeps its last value.
     ''' </summary>
     Private Sub btnBuffer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBuffer.Click
+        If mPolygon1 Is Nothing Then Exit Sub
         If Not mPolygon2 Is Nothing Then
             mResultPolygon = mPolygon1.Union(mPolygon2)
         ElseIf Not mEllipse Is Nothing Then
@@ -76,6 +78,7 @@ Public Class GeometricFunctionsApp
     End Sub
 
     Private Sub btnOverlap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOverlap.Click
+        If mPolygon1 Is Nothing Then Exit Sub
         ' The numbered vertices always come from mPolygon2, even when the result below uses the
         ' ellipse or the rectangle.
         mMultiPoint = mPolygon1.GetOverlappingMultiPoint(mPolygon2)
@@ -90,6 +93,7 @@ Public Class GeometricFunctionsApp
     End Sub
 
     Private Sub btnDifference_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDifference.Click
+        If mPolygon1 Is Nothing Then Exit Sub
         mMultiPoint = mPolygon1.GetDifferenceMultiPoint(mPolygon2)
         If Not mPolygon2 Is Nothing Then
             mResultPolygon = mPolygon1.Difference(mPolygon2)
@@ -102,6 +106,7 @@ Public Class GeometricFunctionsApp
     End Sub
 
     Private Sub btnXOr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnXOr.Click
+        If mPolygon1 Is Nothing Then Exit Sub
         mMultiPoint = mPolygon1.GetXOrMultiPoint(mPolygon2)
         Map1.RefreshDynamic()
     End Sub
@@ -214,6 +219,7 @@ Public Class GeometricFunctionsApp
                 Map1.Mode = ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = ModeType.TrackPoint
 
 
             Case "Line"

@@ -123,6 +123,7 @@ Public Class GreatCircleApp
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackLine

@@ -89,19 +89,19 @@ Public Class ImageApp
         ' polygon, rectangle, ellipse or circle has area.
         If Map1.TrackPolygon.Area(MapAreaUnits.SquareYards) > 0.0# Then
 
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareYards), 2) & " sqrmi"
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
 
         ElseIf Map1.TrackRectangle.Area(MapAreaUnits.SquareFeet) > 0.0# And Map1.TrackRectangle.ZoomTool = False Then
 
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(MapAreaUnits.SquareYards), 2) & " sqrmi"
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
 
         ElseIf Map1.TrackEllipse.Area(MapAreaUnits.SquareFeet) > 0.0# Then
 
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(MapAreaUnits.SquareYards), 2) & " sqrmi"
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
 
         ElseIf Map1.TrackCircle.Area(MapAreaUnits.SquareFeet) > 0.0# Then
 
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(MapAreaUnits.SquareYards), 2) & " sqrmi"
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
 
         ElseIf Map1.TrackLine.Length(MapLengthUnits.Miles) > 0.0# Then
 
@@ -177,6 +177,7 @@ Public Class ImageApp
                 Me.Map1.PrintDocument.DefaultPageSettings.Landscape = True
                 ppd.Document = Me.Map1.PrintDocument
                 ppd.ShowDialog()
+                ppd.Dispose()
 
         End Select
 

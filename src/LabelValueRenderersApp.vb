@@ -159,6 +159,7 @@ Public Class LabelValueRenderersApp
         pthGrBrush.FocusScales = New PointF(0.1, 0.1)
         g.FillEllipse(pthGrBrush, mRectangle)
         pthGrBrush.Dispose()
+        mGraphicsPath.Dispose()
     End Sub
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
         Dim mClickPoint As Geometry.PointR = Map1.ToWorldCoordinate(e.X, e.Y)

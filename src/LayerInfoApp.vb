@@ -56,12 +56,12 @@ Partial Public Class LayerInfoApp
         Dim n As Integer = 0
         Dim lPointFArray() As PointF
         For Each lPointFArray In PointFArray
-            ' Bounds are seeded once, from the first point of the first ring.
+            ' Bounds are seeded once, from the first point of the first ring, shifted as below.
             If n = 0 Then
-                lMaxX = lPointFArray(n).X
-                lMinX = lPointFArray(n).X
-                lMaxY = lPointFArray(n).Y
-                lMinY = lPointFArray(n).Y
+                lMaxX = lPointFArray(n).X - 3
+                lMinX = lPointFArray(n).X - 3
+                lMaxY = lPointFArray(n).Y - 3
+                lMinY = lPointFArray(n).Y - 3
             End If
             For a As Integer = 0 To lPointFArray.GetLength(0) - 1
                 lPointFArray(a).X = lPointFArray(a).X - 3

@@ -261,6 +261,7 @@ Partial Public Class MapLocatorApp
                 Map1.Mode = Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackLine

@@ -63,11 +63,15 @@ Partial Public Class SQLApp
     Private Sub cmdExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExecute.Click
         Me.Cursor = Cursors.WaitCursor
 
-        ' The query runs twice, once for the grid and once for the map selection. If either call
-        ' throws, the wait cursor stays set.
-        DataGrid1.DataSource = Map1.Layers(0).DataQuery(txtSQL.Text, False)
+        ' The query runs twice, once for the grid and once for the map selection. A malformed
+        ' query is reported and leaves the grid and the selection as they were.
+        Try
+            DataGrid1.DataSource = Map1.Layers(0).DataQuery(txtSQL.Text, False)
 
-        Map1.Layers(0).Selects(Map1.Layers(0).DataQuery(txtSQL.Text))
+            Map1.Layers(0).Selects(Map1.Layers(0).DataQuery(txtSQL.Text))
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
 
         Map1.Refresh()
         Me.Cursor = Cursors.Default

@@ -279,6 +279,7 @@ Public Class ShapeDistancesApp
                 Map1.Mode = Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackLine

@@ -214,6 +214,7 @@ Public Class ShapesFromLayersApp
                 Map1.Mode = ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = ModeType.TrackLine

@@ -19,8 +19,8 @@ Public Class ShapesFromTable
     Private Sub ShapesFromTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim r As RectangleR = New RectangleR
 
-        ' Overrides the DecimalDegree unit set in the designer.
-        Map1.MapUnit = MapLengthUnits.Meters
+        ' The counties are in decimal degrees, the unit the designer sets too.
+        Map1.MapUnit = MapLengthUnits.DecimalDegrees
         mLayer = New Layer("..\sampledata\usa\texas\texascounties.shp")
         Map1.CurrentExtent = mLayer.Extent
         DataGrid1.DataSource = mLayer.DataQuery("Select * from " & mLayer.ShapeName & " order by name", True)
@@ -34,6 +34,7 @@ Public Class ShapesFromTable
         ' layer, because the rows are sorted by name.
         iRegionToMark(0) = CType(DataGrid1.Item(DataGrid1.CurrentRowIndex, CType(DataGrid1.DataSource, DataTable).Columns.Count - 2), Integer)
         mLayer.Selects(iRegionToMark)
+        Map1.MapShapes.Clear()
         Map1.MapShapes.Add(New AreaMapShape(CType(DataGrid1.Item(DataGrid1.CurrentRowIndex, CType(DataGrid1.DataSource, DataTable).Columns.Count - 1), MapSuite.Geometry.BaseAreaShape)))
         Map1.Refresh()
     End Sub

@@ -337,6 +337,7 @@ Public Class ShapesRelationshipApp
                 Map1.Mode = ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = ModeType.TrackPoint
 
             Case "Line"
                 e.Button.Pushed = True

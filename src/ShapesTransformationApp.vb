@@ -227,8 +227,11 @@ Public Class ShapesTransformationApp
     ''' Reloads every shape from disk, discarding all transforms and polygon conversions.
     ''' </summary>
     Private Sub btnReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click
+        Dim selected As Integer = ComboBoxShape1.SelectedIndex
         Map1.MapShapes.Clear()
+        ComboBoxShape1.Items.Clear()
         LoadShapes()
+        ComboBoxShape1.SelectedIndex = selected
         Map1.RefreshDynamic()
     End Sub
 

@@ -195,6 +195,7 @@ Partial Public Class SpatialQueriesApp
                 Map1.Mode = Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackLine

@@ -88,11 +88,11 @@ Public Class StreetMapApp
                 Dim streetValues As New SymbolValueCollection
                 Dim interStatePen As New Pen(Color.Black, 10)
                 interStatePen.EndCap = Drawing.Drawing2D.LineCap.Round
-                interStatePen.EndCap = Drawing.Drawing2D.LineCap.Round
+                interStatePen.StartCap = Drawing.Drawing2D.LineCap.Round
                 streetValues.Add(New SymbolValueRenderer.Value("A11", New LineSymbol(interStatePen)))
                 Dim pen As New Pen(Color.Black, 6)
-                interStatePen.EndCap = Drawing.Drawing2D.LineCap.Round
-                interStatePen.EndCap = Drawing.Drawing2D.LineCap.Round
+                pen.EndCap = Drawing.Drawing2D.LineCap.Round
+                pen.StartCap = Drawing.Drawing2D.LineCap.Round
                 streetValues.Add(New SymbolValueRenderer.Value("A25", New LineSymbol(pen)))
                 streetValues.Add(New SymbolValueRenderer.Value("A21", New LineSymbol(pen)))
                 streetValues.Add(New SymbolValueRenderer.Value("A35", New LineSymbol(pen)))
@@ -164,8 +164,8 @@ Public Class StreetMapApp
                 pen5.EndCap = Drawing.Drawing2D.LineCap.Round
                 pen5.StartCap = Drawing.Drawing2D.LineCap.Round
                 Dim pen4 As New Pen(Color.LightPink, 3)
-                pen5.EndCap = Drawing.Drawing2D.LineCap.Round
-                pen5.StartCap = Drawing.Drawing2D.LineCap.Round
+                pen4.EndCap = Drawing.Drawing2D.LineCap.Round
+                pen4.StartCap = Drawing.Drawing2D.LineCap.Round
                 labelSymbols1.Add(New SymbolValueRenderer.Value("A35", New LineSymbol(pen5)))
                 labelSymbols1.Add(New SymbolValueRenderer.Value("A31", New LineSymbol(pen4)))
                 labelSymbols1.Add(New SymbolValueRenderer.Value("A41", New LineSymbol(pen6)))
@@ -278,9 +278,7 @@ Public Class StreetMapApp
                 labelThreshold.LabelRenderers.Add(New LabelRenderer("Name", labelSymbols))
                 labelThreshold.SymbolRenderers.Add(pointsValuesRenderer)
 
-                Layer.Thresholds.Add(pointsThreshold)
                 Layer.Thresholds.Add(labelThreshold)
-                Layer.Thresholds.Add(pointsThreshold)
 
         End Select
         ' Reached for every layer, including names matched by no case.
@@ -374,6 +372,7 @@ Public Class StreetMapApp
                 Map1.PrintDocument.DefaultPageSettings.Landscape = True
                 dialog.Document = Map1.PrintDocument
                 dialog.ShowDialog()
+                dialog.Dispose()
 
         End Select
 

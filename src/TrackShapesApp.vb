@@ -170,6 +170,7 @@ Partial Public Class TrackShapesApp
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackLine

@@ -164,6 +164,7 @@ Public Class XMLShapesApp
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = MapSuite.Winforms.ModeType.TrackLine

@@ -139,6 +139,7 @@ Partial Public Class SelectedInfoApp
                 Map1.Mode = Winforms.ModeType.TrackPoint
             Case "MultiPoint"
                 e.Button.Pushed = True
+                Map1.Mode = Winforms.ModeType.TrackPoint
             Case "Line"
                 e.Button.Pushed = True
                 Map1.Mode = Winforms.ModeType.TrackLine

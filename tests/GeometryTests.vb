@@ -252,6 +252,7 @@ Public Class GeometryTests
             Assert.Equal(1, overlap / 5.25, 1)
             form.btnClear.PerformClick()
             Assert.Null(Field(form, "mPolygon1"))
+            form.btnUnion.PerformClick()
             form.btnLoad.PerformClick()
             form.btnOverlap.PerformClick()
             Assert.Equal(overlap, CType(Field(form, "mResultPolygon"), Polygon).Area(MapLengthUnits.Kilometers, MapAreaUnits.SquareKilometers), 6)

@@ -183,6 +183,10 @@ Public Class LayerTests
         Dim img As Bitmap = Shot(f.Map1), a As Point = Px(f.Map1, -100.49, 33.085), b As Point = Px(f.Map1, -97.25, 33.085)
         Assert.NotEqual(Color.White.ToArgb(), img.GetPixel(a.X, a.Y).ToArgb())
         Assert.Equal(Color.White.ToArgb(), img.GetPixel(b.X, b.Y).ToArgb())
+        ' The next row's county replaces it.
+        f.DataGrid1.CurrentCell = New DataGridCell(62, 0)
+        Assert.Equal(1, f.Map1.MapShapes.Count)
+        Assert.Equal(Color.White.ToArgb(), Shot(f.Map1).GetPixel(a.X, a.Y).ToArgb())
         f.Close()
     End Sub
 

@@ -65,6 +65,10 @@ Public Class QueryTests
         form.RadioButtonSchools.Checked = True
         Assert.Equal("2 austinschools(s) selected.", Status(form.StatusBar1))
         Assert.Equal(2, form.Map1.Layers(2).GetSelected().Length)
+        ' An empty distance box runs no query.
+        form.txtBoxDistance.Text = ""
+        form.RadioButtonTracts.Checked = True
+        Assert.Equal(2, form.Map1.Layers(2).GetSelected().Length)
         form.Close()
     End Sub
 
@@ -83,7 +87,7 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Chosen columns, WHERE and ORDER BY in any case; a malformed query throws and leaves grid and map as they were.
+    ' Chosen columns, WHERE and ORDER BY in any case; a malformed query is reported and leaves grid, map and cursor as they were.
     <Fact>
     Public Sub SqlConditionsOrderColumnsAndMalformedQuery()
         Dim form As SQLApp = Open(Of SQLApp)()
@@ -94,7 +98,17 @@ Public Class QueryTests
         Assert.Equal({"Harris", "Dallas", "Tarrant", "Bexar", "Travis", "El Paso", "Hidalgo", "Collin"}, table.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
         Assert.Equal({15, 43, 57, 70, 101, 108, 220, 227}, form.Map1.Layers(0).GetSelected().OrderBy(Function(i) i))
         form.txtSQL.Text = "Select * from texascounties where"
-        Assert.ThrowsAny(Of Exception)(Sub() form.cmdExecute.PerformClick())
+        Dim shown As Form = Nothing
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               shown = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(o) o.GetType().Name = "MessageBoxForm")
+                               If shown IsNot Nothing Then t.Stop() : shown.Close()
+                           End Sub
+        t.Start()
+        form.cmdExecute.PerformClick()
+        t.Stop()
+        Assert.NotNull(shown)
+        Assert.Equal(Cursors.Default, form.Cursor)
         Assert.Same(table, form.DataGrid1.DataSource)
         Assert.Equal(8, form.Map1.Layers(0).GetSelected().Length)
         form.Close()

@@ -180,6 +180,8 @@ Public Class RenderingTests
         Dim text As Point() = (From x In Enumerable.Range(p.X, 110) From y In Enumerable.Range(p.Y - 26, 22) Let c = map.GetPixel(x, y) Where c.B < 60 AndAlso Math.Abs(CInt(c.R) - c.G) > 60 Select New Point(x, y)).ToArray()
         Dim first As Point = text.OrderBy(Function(t) t.X).First(), last As Point = text.OrderBy(Function(t) t.X).Last()
         Assert.True(map.GetPixel(first.X, first.Y).R > map.GetPixel(first.X, first.Y).G AndAlso map.GetPixel(last.X, last.Y).G > map.GetPixel(last.X, last.Y).R)
+        ' A city with an empty name gets no label and no error.
+        Handler(f, "mCustomTextSymbol_CustomDraw", Graphics.FromImage(map), New ArrayList(), 10.0F, 30.0F, Nothing, "")
         f.Close()
     End Sub
 
