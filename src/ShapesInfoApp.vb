@@ -27,7 +27,7 @@ Partial Public Class ShapesInfoApp
     Private Sub ShapesInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This unit is passed to every Area, Perimeter, Length and Centroid call in UpdateInfo, so
         ' it sets how those calls read shape coordinates.
-        Map1.MapUnit = CType(7, MapSuite.Geometry.MapLengthUnits)
+        Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         Dim mMapLayer As MapSuite.Layer
         mMapLayer = New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
@@ -36,7 +36,7 @@ Partial Public Class ShapesInfoApp
         Dim mAreaSymbol As New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow)))
         mThreshold.SymbolRenderers.Add(mAreaSymbol)
 
-        mMapLayer.ThresholdExtentsUnit = CType(4, MapSuite.Geometry.MapLengthUnits)
+        mMapLayer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
         mMapLayer.Thresholds.Add(mThreshold)
 
         Map1.Layers.Add(mMapLayer)
@@ -233,7 +233,7 @@ Partial Public Class ShapesInfoApp
                 ' Mode buttons stay pushed. The loop below releases every other button, so at most
                 ' one shows as pushed.
                 e.Button.Pushed = True
-                Map1.Mode = CType(5, MapSuite.Winforms.ModeType)
+                Map1.Mode = MapSuite.Winforms.ModeType.TrackZoomIn
             Case "ZI"
                 Map1.ZoomIn(40)
             Case "ZO"
@@ -246,7 +246,7 @@ Partial Public Class ShapesInfoApp
                 Map1.GetPreviousExtent()
             Case "PAN"
                 e.Button.Pushed = True
-                Map1.Mode = CType(1, MapSuite.Winforms.ModeType)
+                Map1.Mode = MapSuite.Winforms.ModeType.Pan
             Case "P Left"
                 Map1.Pan(PanDirection.Left, 20)
             Case "P Right"
@@ -256,7 +256,7 @@ Partial Public Class ShapesInfoApp
             Case "P Down"
                 Map1.Pan(PanDirection.Down, 20)
             Case "Select"
-                Map1.Mode = CType(0, MapSuite.Winforms.ModeType)
+                Map1.Mode = MapSuite.Winforms.ModeType.None
                 ' Pushed holds only what this code sets. The designer starts it True, so the first
                 ' click selects all and clears it, and the next click deselects all and sets it
                 ' again.

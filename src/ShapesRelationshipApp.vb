@@ -30,7 +30,7 @@ Public Class ShapesRelationshipApp
     ''' </summary>
     Private Sub ShapesRelationshipApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Map1.MapUnit = CType(7, MapLengthUnits)
+        Me.Map1.MapUnit = MapLengthUnits.DecimalDegrees
 
         Dim l As Layer = New Layer("..\sampledata\usa\texas\texascounties.shp")
         ' The threshold's bounds are read in the unit set on the layer below, which is miles.

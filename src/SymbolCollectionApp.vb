@@ -33,7 +33,7 @@ Public Class SymbolCollectionApp
     ' prepares a layer for display
     Private Sub PrepareLayer(ByVal Layer As MapSuite.Layer)
         'Set the maplengthunits to be the zoom level thresholds and label thresholds are based on
-        Layer.ThresholdExtentsUnit = CType(4, MapSuite.Geometry.MapLengthUnits)
+        Layer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 
         ' These are shared by both cases and are given new instances in each.
         Dim SymbolRenderer As MapSuite.SymbolRenderer

@@ -13,10 +13,10 @@ Partial Public Class TrackShapesApp
     Private Sub TrackShapesApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' MapUnit is the source unit for every length and area conversion on this form. This
         ' overrides the value set in the designer.
-        Me.Map1.MapUnit = CType(5, MapSuite.Geometry.MapLengthUnits)
+        Me.Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Meters
         ' The designer leaves ScaleBar1.Map as Nothing, so the scale bar is bound only here.
         Me.ScaleBar1.Map = Map1
-        Me.ScaleBar1.UnitFamily = CType(1, MapSuite.Geometry.UnitSystem)
+        Me.ScaleBar1.UnitFamily = MapSuite.Geometry.UnitSystem.MetricSystem
         Me.ScaleBar1.BarColor = Color.Black
         Me.ScaleBar1.BackColor = Color.White
 
@@ -100,19 +100,19 @@ Partial Public Class TrackShapesApp
         ' The first shape with a non-zero measure decides which readout is drawn, so the order
         ' polygon, rectangle, ellipse, circle, line matters. The fixed unit in each probe only
         ' tests for zero and never reaches the screen.
-        If Me.Map1.TrackPolygon.Area(CType(9, MapSuite.Geometry.MapAreaUnits)) > 0 Then
+        If Me.Map1.TrackPolygon.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
             area = Map1.TrackPolygon.Area(ComboBoxAreaUnits.SelectedIndex)
             perimeter = Map1.TrackPolygon.Perimeter(ComboBoxLengthUnits.SelectedIndex)
             ' The readout lines are stacked above the cursor. Y - 30 and Y - 16 leave 14 pixels
             ' per line.
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 30)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 16)
-        ElseIf CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(CType(9, MapSuite.Geometry.MapAreaUnits)) > 0 And Me.Map1.TrackRectangle.ZoomTool = False Then
+        ElseIf CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Me.Map1.TrackRectangle.ZoomTool = False Then
             area = CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
             perimeter = CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 30)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 16)
-        ElseIf CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(CType(9, MapSuite.Geometry.MapAreaUnits)) > 0 Then
+        ElseIf CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
             area = CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
             perimeter = CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
             Dim horizontalRadius As Double = Me.Map1.TrackEllipse.HorizontalRadius(ComboBoxLengthUnits.SelectedIndex)
@@ -124,14 +124,14 @@ Partial Public Class TrackShapesApp
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 32)
             G.DrawString("H. Radius: " & FormatNumber(horizontalRadius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 22)
             G.DrawString("V. Radius: " & FormatNumber(verticalRadius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 12)
-        ElseIf CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(CType(9, MapSuite.Geometry.MapAreaUnits)) > 0 Then
+        ElseIf CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
             area = CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
             Dim radius As Double = Me.Map1.TrackCircle.Radius(ComboBoxLengthUnits.SelectedIndex)
             perimeter = CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 10, FontStyle.Bold), New SolidBrush(Color.Red), X, Y - 35)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 22)
             G.DrawString("Radius: " & FormatNumber(radius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 12)
-        ElseIf Me.Map1.TrackLine.Length(CType(6, MapSuite.Geometry.MapLengthUnits)) > 0 Then
+        ElseIf Me.Map1.TrackLine.Length(MapSuite.Geometry.MapLengthUnits.Kilometers) > 0 Then
             Dim length As Double = Me.Map1.TrackLine.Length(ComboBoxLengthUnits.SelectedIndex)
             Dim lastSegmentLength As Double = Me.Map1.TrackLine.LastSegmentLength(ComboBoxLengthUnits.SelectedIndex)
             G.DrawString("Length: " & FormatNumber(length, 2) & currentLengthUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 30)
