@@ -44,9 +44,8 @@ Partial Public Class ClassBreakRenderersApp
                 New System.Drawing.SolidBrush(System.Drawing.Color.DarkGreen)), _
             New AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.Black), _
                 New System.Drawing.SolidBrush(System.Drawing.Color.Green)))
-        ' The cast reads the cap's BelowBreakSymbols as a ClassBreak, so the fourth legend swatch
-        ' matches the range just below 60.
-        Me.SymbolDisplayer4.Symbols = CType(sbc, MapSuite.SymbolClassBreakRenderer.ClassBreak).BelowBreakSymbols
+        ' The fourth legend swatch takes the cap's BelowBreakSymbols, the range just below 60.
+        Me.SymbolDisplayer4.Symbols = sbc.BelowBreakSymbols
         Me.SymbolDisplayer5.Symbols = sbc.AboveBreakSymbols
 
         symbolClassBreaks.Add(sbc)

@@ -91,7 +91,7 @@ Public Class ComboQuery
         Map1.Layers.Item(0).Selects(SelectIds)
         ' Panel 3 is StatusBarPanelInfo. TrackShapesDraw also writes measurements there while a
         ' shape is being drawn.
-        StatusBar1.Panels.Item(3).Text = CType(CType(Map1.Layers.Item(0).GetSelected(), Array).Length, String) & " " & Map1.Layers.Item(0).ShapeName & "(s) selected."
+        StatusBar1.Panels.Item(3).Text = Map1.Layers.Item(0).GetSelected().Length & " " & Map1.Layers.Item(0).ShapeName & "(s) selected."
         Map1.Refresh()
         DataGrid1.DataSource = Map1.Layers.Item(0).DataQuery(Map1.Layers.Item(0).GetSelected(), False)
     End Sub

@@ -130,7 +130,7 @@ Public Class GeometricFunctionsApp
         Map1.DrawShape(mPolygon2, New AreaSymbol(New Pen(Color.Black), New SolidBrush(Color.FromArgb(50, Color.Blue))), g)
         Map1.DrawShape(mEllipse, New AreaSymbol(New Pen(Color.Black), New SolidBrush(Color.FromArgb(50, Color.Green))), g)
         Map1.DrawShape(mStraightRectangle, New AreaSymbol(New Pen(Color.Black), New SolidBrush(Color.FromArgb(50, Color.Blue))), g)
-        Map1.DrawShape(mResultPolygon, New AreaSymbol(New Pen(Color.Red, 5), New SolidBrush((Color.FromArgb(150, Color.Yellow)))), g)
+        Map1.DrawShape(mResultPolygon, New AreaSymbol(New Pen(Color.Red, 5), New SolidBrush(Color.FromArgb(150, Color.Yellow))), g)
         Map1.DrawShape(mMultiPoint, New PointSymbol(PointStyleEnum.Circle, New Pen(Color.Black), New SolidBrush(Color.Red), 10), g)
         Map1.DrawShape(Me.mPointShape, New PointSymbol(PointStyleEnum.Circle), g)
 
@@ -317,22 +317,22 @@ Public Class GeometricFunctionsApp
                 ' These shapes go into Map1.MapShapes, not into the operand fields, so the
                 ' geometric buttons never use them.
                 Dim mStraightRectangle As New Geometry.StraightRectangle
-                Me.Map1.MapShapes.Add(New AreaMapShape((mStraightRectangle.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New AreaMapShape(mStraightRectangle.FromXMLFile(fileinfo)))
             ElseIf InStr(fileinfo, GetType(Geometry.LineShape).ToString) Then
                 Dim mLineShape As New Geometry.LineShape
-                Me.Map1.MapShapes.Add(New LineMapShape((mLineShape.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New LineMapShape(mLineShape.FromXMLFile(fileinfo)))
             ElseIf InStr(fileinfo, GetType(Geometry.PointShape).ToString) Then
                 Dim mPointShape As New Geometry.PointShape
-                Me.Map1.MapShapes.Add(New PointMapShape((mPointShape.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New PointMapShape(mPointShape.FromXMLFile(fileinfo)))
             ElseIf InStr(fileinfo, GetType(Geometry.Ellipse).ToString) Then
                 Dim msEllipse As New Geometry.Ellipse
-                Me.Map1.MapShapes.Add(New AreaMapShape((msEllipse.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New AreaMapShape(msEllipse.FromXMLFile(fileinfo)))
             ElseIf InStr(fileinfo, GetType(Geometry.MultiPoint).ToString) Then
                 Dim msMultiPoint As New Geometry.MultiPoint
-                Me.Map1.MapShapes.Add(New PointMapShape((msMultiPoint.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New PointMapShape(msMultiPoint.FromXMLFile(fileinfo)))
             ElseIf InStr(fileinfo, GetType(Geometry.MultiLine).ToString) Then
                 Dim mMultiLine As New Geometry.MultiLine
-                Me.Map1.MapShapes.Add(New LineMapShape((mMultiLine.FromXMLFile(fileinfo))))
+                Me.Map1.MapShapes.Add(New LineMapShape(mMultiLine.FromXMLFile(fileinfo)))
             End If
         Next
         Map1.Refresh()

@@ -168,12 +168,12 @@ Public Class GreatCircleApp
         ' track zoom is skipped, and line length shows only when no area is positive.
         If Map1.TrackPolygon.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
-        ElseIf CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Not Map1.TrackRectangle.ZoomTool Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
-        ElseIf CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
-        ElseIf CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf Map1.TrackRectangle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Not Map1.TrackRectangle.ZoomTool Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf Map1.TrackEllipse.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
+        ElseIf Map1.TrackCircle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers), 2) & " sqkm"
         ElseIf Map1.TrackLine.Length(MapSuite.Geometry.MapLengthUnits.Kilometers) > 0 Then
             ' The total is in kilometres but the segment in miles.
             StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(MapSuite.Geometry.MapLengthUnits.Kilometers), 2) & " km   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(MapSuite.Geometry.MapLengthUnits.Miles), 2) & " mi"

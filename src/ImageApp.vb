@@ -126,11 +126,11 @@ Public Class ImageApp
 
             Case "ZI"
                 '                'MAP
-                Me.Map1.ZoomIn(CInt(40))
+                Me.Map1.ZoomIn(40)
 
             Case "ZO"
                 '                'MAP
-                Me.Map1.ZoomOut(CInt(40))
+                Me.Map1.ZoomOut(40)
 
             ' This uses ImageLayers(0), so at least one image layer must be loaded. Load adds the
             ' aerial photo.

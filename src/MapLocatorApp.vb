@@ -114,8 +114,8 @@ Partial Public Class MapLocatorApp
 
         ' The drag rectangle uses the marker's translucent brush, so it looks like the marker
         ' while tracking.
-        CType(MapLocator.TrackRectangle, Winforms.AreaTrackShape).AreaSymbol.Brush = areaSymbol.Brush
-        CType(MapLocator.TrackRectangle, Winforms.AreaTrackShape).AreaSymbol.Pen = New Pen(Color.Black, 1)
+        MapLocator.TrackRectangle.AreaSymbol.Brush = areaSymbol.Brush
+        MapLocator.TrackRectangle.AreaSymbol.Pen = New Pen(Color.Black, 1)
 
         ' This must be the first shape added to the locator. Every other handler reaches the
         ' marker as MapShapes(0).
@@ -182,7 +182,7 @@ Partial Public Class MapLocatorApp
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
         Dim coordinate As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
         StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(coordinate)
-        StatusBar1.Panels(1).Text = "X: " & (coordinate.X & "  Y: ") & coordinate.Y
+        StatusBar1.Panels(1).Text = "X: " & coordinate.X & "  Y: " & coordinate.Y
         StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
     End Sub
 

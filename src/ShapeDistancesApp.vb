@@ -223,12 +223,12 @@ Public Class ShapeDistancesApp
         'Info Windows displays measurement of tracking polygon,circle etc when the user is digitizing the shape..    
         If Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles) > 0 Then
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf (CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles) > 0) And (Map1.TrackRectangle.ZoomTool) = False Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareKilometers) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareKilometers) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf (Map1.TrackRectangle.Area(MapAreaUnits.SquareMiles) > 0) And (Map1.TrackRectangle.ZoomTool) = False Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackEllipse.Area(MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackCircle.Area(MapAreaUnits.SquareKilometers) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
         ElseIf Map1.TrackLine.Length(MapLengthUnits.Feet) > 0 Then
             StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(MapLengthUnits.Miles), 2) & " mi   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(MapLengthUnits.Miles), 2) & " mi"
         End If

@@ -188,7 +188,7 @@ Partial Public Class ShapesInfoApp
                 lblMinY.Text = ""
             Else
                 mMultiPointShape = CType(Map1.MapShapes.Item(ComboBoxShapes.SelectedItem), MapSuite.PointMapShape).Shape
-                mCenterPoint = CType(mMultiPointShape.Centroid, Geometry.PointShape)
+                mCenterPoint = mMultiPointShape.Centroid
                 lblMinX.Text = DecimalDegrees.DecimalDegreesToDMS(mMultiPointShape.Envelope.UpperLeftPoint.X)
                 lblMaxY.Text = DecimalDegrees.DecimalDegreesToDMS(mMultiPointShape.Envelope.UpperLeftPoint.Y)
                 lblMaxX.Text = DecimalDegrees.DecimalDegreesToDMS(mMultiPointShape.Envelope.LowerRightPoint.X)

@@ -26,7 +26,7 @@ Public Class StreetMapApp
         ' Layers(3) is the streets layer, so the start view is derived from the street extent. The
         ' "FE" case repeats these three steps with the same factor of 20, and the two must change
         ' together to keep Full Extent equal to the start view.
-        Rect = CType(Map1.Layers(3).Extent, Geometry.RectangleR)
+        Rect = Map1.Layers(3).Extent
         Rect.ScaleDown(20)
         Map1.CurrentExtent = Rect
         Map1.CanvasColor = System.Drawing.Color.LightGoldenrodYellow
@@ -322,12 +322,12 @@ Public Class StreetMapApp
         ' keeps its previous text.
         If Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareMiles) > 0 Then
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMeters) > 0 And Not (Map1.TrackRectangle.ZoomTool) Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMeters) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMeters) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareMeters) > 0 And Not (Map1.TrackRectangle.ZoomTool) Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareMeters) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackCircle.Area(Geometry.MapAreaUnits.SquareMeters) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(Geometry.MapAreaUnits.SquareMiles), 2) & " sqrmi"
         ElseIf Map1.TrackLine.Length(Geometry.MapLengthUnits.Kilometers) > 0 Then
             StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(Geometry.MapLengthUnits.Miles), 2) & " mi" & "   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(Geometry.MapLengthUnits.Miles), 2) & " mi"
         End If

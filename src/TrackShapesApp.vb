@@ -30,9 +30,8 @@ Partial Public Class TrackShapesApp
         ComboBoxAreaUnits.SelectedIndex = 7
         ComboBoxUnitSystem.SelectedIndex = 1
 
-        ' An alpha of 100 out of 255 keeps the polygon being tracked see-through. The cast is
-        ' needed to reach AreaSymbol.
-        CType(Map1.TrackPolygon, MapSuite.Winforms.AreaTrackShape).AreaSymbol = New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(100, System.Drawing.Color.BlueViolet)), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.BlueViolet)))
+        ' An alpha of 100 out of 255 keeps the polygon being tracked see-through.
+        Map1.TrackPolygon.AreaSymbol = New MapSuite.AreaSymbol(New System.Drawing.Pen(System.Drawing.Color.FromArgb(100, System.Drawing.Color.BlueViolet)), New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(100, System.Drawing.Color.BlueViolet)))
 
     End Sub
 
@@ -107,14 +106,14 @@ Partial Public Class TrackShapesApp
             ' per line.
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 30)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 16)
-        ElseIf CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Me.Map1.TrackRectangle.ZoomTool = False Then
-            area = CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
-            perimeter = CType(Me.Map1.TrackRectangle, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
+        ElseIf Me.Map1.TrackRectangle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 And Me.Map1.TrackRectangle.ZoomTool = False Then
+            area = Me.Map1.TrackRectangle.Area(ComboBoxAreaUnits.SelectedIndex)
+            perimeter = Me.Map1.TrackRectangle.Perimeter(ComboBoxLengthUnits.SelectedIndex)
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 30)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 9, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 16)
-        ElseIf CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
-            area = CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
-            perimeter = CType(Me.Map1.TrackEllipse, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
+        ElseIf Me.Map1.TrackEllipse.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            area = Me.Map1.TrackEllipse.Area(ComboBoxAreaUnits.SelectedIndex)
+            perimeter = Me.Map1.TrackEllipse.Perimeter(ComboBoxLengthUnits.SelectedIndex)
             Dim horizontalRadius As Double = Me.Map1.TrackEllipse.HorizontalRadius(ComboBoxLengthUnits.SelectedIndex)
             Dim verticalRadius As Double = Me.Map1.TrackEllipse.VericalRadius(ComboBoxLengthUnits.SelectedIndex)
 
@@ -124,10 +123,10 @@ Partial Public Class TrackShapesApp
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 32)
             G.DrawString("H. Radius: " & FormatNumber(horizontalRadius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 22)
             G.DrawString("V. Radius: " & FormatNumber(verticalRadius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 12)
-        ElseIf CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
-            area = CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Area(ComboBoxAreaUnits.SelectedIndex)
+        ElseIf Me.Map1.TrackCircle.Area(MapSuite.Geometry.MapAreaUnits.SquareKilometers) > 0 Then
+            area = Me.Map1.TrackCircle.Area(ComboBoxAreaUnits.SelectedIndex)
             Dim radius As Double = Me.Map1.TrackCircle.Radius(ComboBoxLengthUnits.SelectedIndex)
-            perimeter = CType(Me.Map1.TrackCircle, MapSuite.Winforms.AreaTrackShape).Perimeter(ComboBoxLengthUnits.SelectedIndex)
+            perimeter = Me.Map1.TrackCircle.Perimeter(ComboBoxLengthUnits.SelectedIndex)
             G.DrawString("Area: " & FormatNumber(area, 2) & currentAreaUnitAbbr, New Font("Arial", 10, FontStyle.Bold), New SolidBrush(Color.Red), X, Y - 35)
             G.DrawString("Perimeter: " & FormatNumber(perimeter, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 22)
             G.DrawString("Radius: " & FormatNumber(radius, 2) & currentLengthUnitAbbr, New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black), X, Y - 12)

@@ -30,10 +30,10 @@ Partial Public Class SelectedInfoApp
         ' An alpha of 0 makes the fill invisible, so tracked areas show only a red outline over
         ' the counties.
         Dim s1 As New AreaSymbol(New Pen(Color.Red, 2), New SolidBrush(Color.FromArgb(0, 0, 0, 0)))
-        CType(Map1.TrackPolygon, Winforms.AreaTrackShape).AreaSymbol = s1
-        CType(Map1.TrackRectangle, Winforms.AreaTrackShape).AreaSymbol = s1
-        CType(Map1.TrackCircle, Winforms.AreaTrackShape).AreaSymbol = s1
-        CType(Map1.TrackEllipse, Winforms.AreaTrackShape).AreaSymbol = s1
+        Map1.TrackPolygon.AreaSymbol = s1
+        Map1.TrackRectangle.AreaSymbol = s1
+        Map1.TrackCircle.AreaSymbol = s1
+        Map1.TrackEllipse.AreaSymbol = s1
         Map1.TrackLine.LineSymbol = New LineSymbol(New Pen(Color.Red, 2))
 
         ' Index 0 is layer1, the only layer added, and every other Layers(0) relies on this.
@@ -85,19 +85,19 @@ Partial Public Class SelectedInfoApp
         ' polygon hides the others.
         If Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles) > 0 Then
             StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackPolygon.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 And Map1.TrackRectangle.ZoomTool = False Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackRectangle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackEllipse, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
-        ElseIf CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.Acres) > 0 Then
-            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(CType(Map1.TrackCircle, Winforms.AreaTrackShape).Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackRectangle.Area(MapAreaUnits.Acres) > 0 And Map1.TrackRectangle.ZoomTool = False Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackRectangle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackEllipse.Area(MapAreaUnits.Acres) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackEllipse.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
+        ElseIf Map1.TrackCircle.Area(MapAreaUnits.Acres) > 0 Then
+            StatusBar1.Panels(3).Text = "Area: " & FormatNumber(Map1.TrackCircle.Area(MapAreaUnits.SquareMiles), 2) & " sqrmi"
         ElseIf Map1.TrackLine.Length(MapLengthUnits.Feet) > 0 Then
-            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber((Map1.TrackLine.Length(MapLengthUnits.Miles)), 2) & " mi   Segment Length: " & FormatNumber((Map1.TrackLine.LastSegmentLength(MapLengthUnits.Miles)), 2) & " mi"
+            StatusBar1.Panels(3).Text = "Total Length: " & FormatNumber(Map1.TrackLine.Length(MapLengthUnits.Miles), 2) & " mi   Segment Length: " & FormatNumber(Map1.TrackLine.LastSegmentLength(MapLengthUnits.Miles), 2) & " mi"
         End If
     End Sub
 
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
-        Dim worldPoint As PointR = Map1.ToWorldCoordinate(CInt(e.X), CInt(e.Y))
+        Dim worldPoint As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
 
         StatusBar1.Panels(0).Text = DecimalDegrees.DecimalDegreesToDMS(worldPoint)
         StatusBar1.Panels(1).Text = "X: " & worldPoint.X & "  Y: " & worldPoint.Y
