@@ -102,7 +102,7 @@ Public Class CrossingsApp
         Dim points As New Collection
         Dim crossingSymbol As New PointSymbol(PointStyleEnum.Star, New Pen(Color.Black), New SolidBrush(Color.Red), 8)
         Dim pt As MultiPoint
-        Dim test As Integer
+        Dim crossingCount As Integer
         ' Each unordered pair is tested once because j starts after i, so n shapes give n(n-1)/2
         ' tests (10 shapes give 45), and no shape is tested against itself.
         For i As Integer = 0 To Map1.MapShapes.Count - 1
@@ -138,7 +138,7 @@ Public Class CrossingsApp
                 c = Nothing
                 ' The total counts every point in each pair's result, so a spot where three shapes
                 ' meet adds one point per crossing pair.
-                If crossings IsNot Nothing Then test = test + crossings.Points.Count
+                If crossings IsNot Nothing Then crossingCount = crossingCount + crossings.Points.Count
             Next
         Next
 
@@ -147,7 +147,7 @@ Public Class CrossingsApp
         Next
 
         ' Panels(3) is StatusBarPanelInfo, fourth in the order the status bar panels were added.
-        StatusBar1.Panels(3).Text = CStr(test) & " crossings"
+        StatusBar1.Panels(3).Text = CStr(crossingCount) & " crossings"
     End Sub
 
     ''' <summary>

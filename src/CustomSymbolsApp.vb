@@ -90,7 +90,7 @@ Public Class CustomSymbolsApp
 	Private Sub mCustomTextSymbol_CustomDraw(ByVal g As Graphics, ByVal PointFArray As System.Collections.ArrayList, ByVal X As Single, ByVal Y As Single, ByVal TextSymbol As TextSymbol, ByVal Text As String) Handles mCustomTextSymbol.CustomDraw
 		' An empty name measures zero wide, which no gradient brush takes.
 		If Text = "" Then Exit Sub
-		Dim sizeEmptySpace As New SizeF
+		Dim textSize As New SizeF
 		Dim fmt As New StringFormat()
 		fmt.Alignment = StringAlignment.Far
 
@@ -98,11 +98,11 @@ Public Class CustomSymbolsApp
 
 		Dim stringFont As Font = New Font("Arial", 12, FontStyle.Bold)
 
-		sizeEmptySpace = g.MeasureString(Text, stringFont)
+		textSize = g.MeasureString(Text, stringFont)
 
 		' The box is exactly the measured text size, with its top edge 22 pixels above Y. For
 		' example, text measuring 60 by 19 at (100, 200) gets the box (100, 178) to (160, 197).
-		Dim stringBounds As New RectangleF(X, Y - 22, sizeEmptySpace.Width, sizeEmptySpace.Height)
+		Dim stringBounds As New RectangleF(X, Y - 22, textSize.Width, textSize.Height)
 
 		' At angle 0 the gradient runs from red on the box's left edge to green on its right edge.
 		Dim brush As New Drawing2D.LinearGradientBrush(stringBounds, Color.Red, Color.Green, 0, False)
@@ -123,9 +123,8 @@ Public Class CustomSymbolsApp
 	Private Sub mCustomPointSymbol_CustomDraw(ByVal g As Graphics, ByVal PointF As System.Drawing.PointF, ByVal PointSymbol As PointSymbol) Handles mCustomPointSymbol.CustomDraw
 		Dim gPath As New System.Drawing.Drawing2D.GraphicsPath()
 		' A 20 by 20 square centred on the point; CInt rounds halves to even, so 95.5 becomes 96.
-		Dim A As New Rectangle(CInt(PointF.X - 10), CInt(PointF.Y - 10), 20, 20)
+		Dim rect As New Rectangle(CInt(PointF.X - 10), CInt(PointF.Y - 10), 20, 20)
 
-		Dim rect As Rectangle = A
 		gPath.AddEllipse(rect)
 
 		Dim pthGrBrush As New System.Drawing.Drawing2D.PathGradientBrush(gPath.PathPoints)

@@ -30,16 +30,16 @@ Public Class ImageApp
 
     Private Sub ImageApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim drinkingWaterLayer As Layer
+        Dim roadsLayer As Layer
 
         ' The relative path resolves against the working directory, not the executable's folder.
-        drinkingWaterLayer = New Layer("..\sampledata\usa\unionspring\unionspringroads.shp")
+        roadsLayer = New Layer("..\sampledata\usa\unionspring\unionspringroads.shp")
 
         'Apply thematics and styles to the roads layer
         Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
         Map1.ImageLayers.Add(New ImageLayer("..\sampledata\usa\unionspring\doqq_cir_unionsprg_ny.tif"))
 
-        drinkingWaterLayer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
+        roadsLayer.ThresholdExtentsUnit = MapSuite.Geometry.MapLengthUnits.Miles
 
         'Using thresholds
         Dim threshold As Threshold
@@ -65,8 +65,8 @@ Public Class ImageApp
         labelRenderer = New LabelRenderer("Name", New TextSymbol(New Font("Arial", 8, FontStyle.Bold), New SolidBrush(Color.Black)))
         threshold.LabelRenderers.Add(labelRenderer)
 
-        drinkingWaterLayer.Thresholds.Add(threshold)
-        Map1.Layers.Add(drinkingWaterLayer)
+        roadsLayer.Thresholds.Add(threshold)
+        Map1.Layers.Add(roadsLayer)
 
         Map1.Refresh()
 

@@ -21,8 +21,8 @@ Public Class LabelValueRenderersApp
 
 #Region "Events"
     Private Sub LabelValueRenderersApp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Overrides the designer's Millimeters; the km conversion at 503 and the DMS text at 544
-        ' assume decimal degrees.
+        ' Overrides the designer's Millimeters; the km conversion in Map1_MapNewScaleFactor and the
+        ' DMS text in Map1_MouseMove assume decimal degrees.
         Map1.MapUnit = Geometry.MapLengthUnits.Decimaldegrees
         PrepareLayer(New Layer("..\sampledata\europe\europecountries.shp"))
         PrepareLayer(New Layer("..\sampledata\europe\europecities.shp"))
@@ -37,7 +37,7 @@ Public Class LabelValueRenderersApp
     Private Sub PrepareLayer(ByVal Layer As Layer)
         ' Threshold bounds below are read in kilometres of visible extent.
         Layer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Kilometers
-        ' Any other shape name gets no thresholds but is still added at 499.
+        ' Any other shape name gets no thresholds but is still added below.
         Select Case Layer.ShapeName
             Case "europecountries"
                 Dim mCountryThreshold As New Threshold(10000, 0)
@@ -78,7 +78,7 @@ Public Class LabelValueRenderersApp
                 Dim mMillionPlusLabels As New LabelValueRenderer("Capital", "Name", mMillionPlusLabelValues)
                 mCityThreshold.LabelRenderers.Add(mMillionPlusLabels)
 
-                ' The lower bound of 447 is the upper bound here, so both zoom ranges share 2500
+                ' mCityThreshold's lower bound is the upper bound here, so both zoom ranges share 2500
                 ' km. The same class-break renderer is reused so marks stay identical across the
                 ' switch.
                 Dim mLessThanAMillionThreshold As New Threshold(2500, 0)
@@ -87,8 +87,8 @@ Public Class LabelValueRenderersApp
                 Dim mLessThanAMillionLabelValues As New LabelValueCollection
 
 
-                ' This is the same capital style as at 473, so capital labels do not change at
-                ' 2500 km.
+                ' This is the same capital style as in mMillionPlusLabelValues, so capital labels do not
+                ' change at 2500 km.
                 mLessThanAMillionLabelValues.Add(New LabelValueRenderer.LabelValue("Y", New TextSymbol(New Font("Arial", 12, FontStyle.Bold), New SolidBrush(Color.Black), 0, -18)))
                 ' Only this threshold labels non-capitals, so other cities get names only below
                 ' 2500 km.
@@ -112,7 +112,8 @@ Public Class LabelValueRenderersApp
         Map1.Layers.Add(Layer)
     End Sub
     ''' <summary>
-    ''' The legend's Other City row follows the 2500 km bound of 477; change both together.
+    ''' The legend's Other City row follows the 2500 km bound of mLessThanAMillionThreshold; change
+    ''' both together.
     ''' </summary>
     Private Sub Map1_MapNewScaleFactor(ByVal Extent As Geometry.RectangleR, ByVal MapWidth As Integer, ByVal MapHeight As Integer, ByVal MapUnit As Geometry.MapLengthUnits) Handles Map1.MapNewScaleFactor
         'When the extents of the visible map area are at least 2500 KM from one side to the other it will hide the Other Cities in the legend
@@ -183,7 +184,7 @@ Public Class LabelValueRenderersApp
             Case "ZO"
                 Map1.ZoomOut(40)
             Case "FE"
-                ' Keep this in step with the start-up extent at 432.
+                ' Keep this in step with the start-up extent set in Load.
                 Dim mEuroExtent As RectangleR = Map1.Layers(1).Extent
                 mEuroExtent.ScaleUp(4)
                 Map1.CurrentExtent = mEuroExtent

@@ -162,15 +162,15 @@ Partial Public Class MapLocatorApp
             ' to a point 1 pixel left is doubled for the width, so the dot is about 2 pixels
             ' across.
             Dim center As PointF = MapLocator.ToCanvasCoordinate(rect.Envelope.Center.X, rect.Envelope.Center.Y)
-            Dim topCenter As New PointF()
+            Dim leftOfCenter As New PointF()
 
             Dim currentCenterPointForMap1 As New Ellipse()
 
-            topCenter.X = center.X - 1
-            topCenter.Y = center.Y
+            leftOfCenter.X = center.X - 1
+            leftOfCenter.Y = center.Y
 
             currentCenterPointForMap1.Center = New PointShape(MapLocator.ToWorldCoordinate(CInt(center.X), CInt(center.Y)))
-            Dim distance As Double = MapLocator.DistanceToWorldCoordinate(center, topCenter)
+            Dim distance As Double = MapLocator.DistanceToWorldCoordinate(center, leftOfCenter)
             currentCenterPointForMap1.Width = distance * 2
             currentCenterPointForMap1.Height = distance * 2
 

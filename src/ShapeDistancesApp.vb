@@ -14,18 +14,18 @@ Public Class ShapeDistancesApp
         Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.DecimalDegrees
 
         'Create a new Layer from the Texas counties shapefile
-        Dim oCountryLayer As New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
-        Dim oCountrySymbol As MapSuite.SymbolRenderer
-        Dim oCountryThreshold As New MapSuite.Threshold(4000, 0)
+        Dim oCountyLayer As New MapSuite.Layer("..\sampledata\usa\texas\texascounties.shp")
+        Dim oCountySymbol As MapSuite.SymbolRenderer
+        Dim oCountyThreshold As New MapSuite.Threshold(4000, 0)
 
-        oCountrySymbol = New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow)))
-        oCountryThreshold.SymbolRenderers.Add(oCountrySymbol)
+        oCountySymbol = New MapSuite.SymbolRenderer(New MapSuite.AreaSymbol(New Pen(Color.Black, 1), New SolidBrush(Color.LightYellow)))
+        oCountyThreshold.SymbolRenderers.Add(oCountySymbol)
 
-        oCountryLayer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Miles
-        oCountryLayer.Thresholds.Add(oCountryThreshold)
+        oCountyLayer.ThresholdExtentsUnit = Geometry.MapLengthUnits.Miles
+        oCountyLayer.Thresholds.Add(oCountyThreshold)
 
         'Add the counties layer to the map
-        Map1.Layers.Add(oCountryLayer)
+        Map1.Layers.Add(oCountyLayer)
 
         ' The list position is passed to DistanceTo as the length unit, so reordering the items
         ' changes the unit used. Index 4 is "miles".

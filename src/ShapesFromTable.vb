@@ -17,8 +17,6 @@ Public Class ShapesFromTable
     End Sub
 
     Private Sub ShapesFromTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim r As RectangleR = New RectangleR
-
         ' The counties are in decimal degrees, the unit the designer sets too.
         Map1.MapUnit = MapLengthUnits.DecimalDegrees
         mLayer = New Layer("..\sampledata\usa\texas\texascounties.shp")

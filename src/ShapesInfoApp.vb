@@ -62,16 +62,16 @@ Partial Public Class ShapesInfoApp
     ''' index i is MapShapes index i. Files whose path holds none of the type names are skipped.
     ''' </summary>
     Private Sub LoadShapes()
-        Dim mZipFiles As String()
+        Dim mXMLFiles As String()
         Dim mShape As MapSuite.AreaMapShape
         Dim mLineMapShape As MapSuite.LineMapShape
         Dim mPointMapShape As MapSuite.PointMapShape
 
         ' The relative path resolves against the current working directory.
-        mZipFiles = System.IO.Directory.GetFiles("..\sampledata\xml")
+        mXMLFiles = System.IO.Directory.GetFiles("..\sampledata\xml")
 
         Dim mFile As String
-        For Each mFile In mZipFiles
+        For Each mFile In mXMLFiles
             ' InStr returns 0 when the full type name is absent, and any other position counts as
             ' True.
             If InStr(mFile, GetType(MapSuite.Geometry.Polygon).ToString) Then

@@ -68,9 +68,6 @@ Public Class ShapesRelationshipApp
         Dim nextline As MapSuite.Geometry.BaseLineShape
         Dim startpoint As MapSuite.Geometry.BasePointShape
         Dim nextpoint As MapSuite.Geometry.BasePointShape
-        Dim psmb As MapSuite.PointSymbol
-
-        psmb = New PointSymbol(PointStyleEnum.Circle, New System.Drawing.Pen(System.Drawing.Color.Black), New System.Drawing.SolidBrush(System.Drawing.Color.Red), 8)
 
         ' Cleared first so that repeated redraws do not stack duplicate entries.
         ListBoxRelations.Items.Clear()
@@ -160,7 +157,7 @@ Public Class ShapesRelationshipApp
     ''' </summary>
     Private Sub LoadShapes()
 
-        Dim fe As String()
+        Dim xmlFiles As String()
         Dim shape As MapSuite.AreaMapShape
         Dim nextpolygon As MapSuite.Geometry.Polygon
         Dim nextrectangle As StraightRectangle
@@ -172,11 +169,11 @@ Public Class ShapesRelationshipApp
         Dim nextmultipoint As MapSuite.Geometry.MultiPoint
         Dim nextmultiline As MapSuite.Geometry.MultiLine
 
-        fe = IO.Directory.GetFiles("..\sampledata\xml")
+        xmlFiles = IO.Directory.GetFiles("..\sampledata\xml")
 
         Dim str As String
 
-        For Each str In fe
+        For Each str In xmlFiles
 
             If InStr(str, GetType(MapSuite.Geometry.Polygon).ToString) Then
                 nextpolygon = New MapSuite.Geometry.Polygon

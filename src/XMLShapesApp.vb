@@ -16,7 +16,7 @@ Public Class XMLShapesApp
         'Add any initialization after the InitializeComponent() call
     End Sub
 
-    Private Sub TrackShapesApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub XMLShapesApp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Map1.CanvasBrush = New System.Drawing.Drawing2D.HatchBrush(System.Drawing.Drawing2D.HatchStyle.Weave, Color.LightGray, Color.White)
         Map1.MapUnit = MapSuite.Geometry.MapLengthUnits.Miles
         ' This gives a blank grid 1000 units wide and 1000 high.
@@ -27,10 +27,10 @@ Public Class XMLShapesApp
     End Sub
 
     Private Sub Map1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Map1.MouseMove
-        Dim TesiPoint As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
+        Dim worldPoint As PointR = Map1.ToWorldCoordinate(e.X, e.Y)
         ' Panels is zero-based. Index 1 is the second panel and shows map coordinates; index 2
         ' shows screen pixels. Panel 0 is never updated.
-        StatusBar1.Panels(1).Text = "X: " & TesiPoint.X & "  Y: " & TesiPoint.Y
+        StatusBar1.Panels(1).Text = "X: " & worldPoint.X & "  Y: " & worldPoint.Y
         StatusBar1.Panels(2).Text = "X: " & e.X & "  Y: " & e.Y
     End Sub
 
