@@ -30,7 +30,7 @@ Public Class LayerTests
         Return layer.GetSelected().OrderBy(Function(i) i).ToArray()
     End Function
 
-    ' Job 18: the grid sorts by name without case ("DeWitt", record 59, follows "Denton"); its row selects and zooms.
+    ' The grid sorts by name without case ("DeWitt", record 59, follows "Denton"); its row selects and zooms.
     <Fact>
     Public Sub LayerInfoSelectsTheChosenCountyAndZoomsToIt()
         Dim f As LayerInfoApp = Open(Of LayerInfoApp)()
@@ -54,7 +54,7 @@ Public Class LayerTests
         f.Close()
     End Sub
 
-    ' Job 19: a tracked rectangle selects the 4 x 3 counties it meets; status bar and grid follow.
+    ' A tracked rectangle selects the 4 x 3 counties it meets; status bar and grid follow.
     <Fact>
     Public Sub SelectedListsTheCountiesATrackedAreaMeets()
         Dim f As SelectedInfoApp = Open(Of SelectedInfoApp)()
@@ -95,7 +95,7 @@ Public Class LayerTests
         f.Close()
     End Sub
 
-    ' Job 20: the roads layer's description, its records in the grid, and a chosen row selected on the map.
+    ' The roads layer's description, its records in the grid, and a chosen row selected on the map.
     <Fact>
     Public Sub LayerDescriptionDescribesRoadsAndSelectsTheChosenRecord()
         Dim f As LayerDescriptionApp = Open(Of LayerDescriptionApp)()
@@ -118,7 +118,7 @@ Public Class LayerTests
         f.Close()
     End Sub
 
-    ' Job 21: county 182, road 1051 and city 163 at start; a point click moves the county highlight; an area adds those within it.
+    ' County 182, road 1051 and city 163 at start; a point click moves the county highlight; an area adds those within it.
     <Fact>
     Public Sub ShapesFromLayerHighlightsAndPicksFeatures()
         Dim f As ShapesFromLayersApp = Open(Of ShapesFromLayersApp)()
@@ -169,7 +169,7 @@ Public Class LayerTests
         f.Close()
     End Sub
 
-    ' Job 22 (and the record number read beside the sorted name): the DeWitt row selects record 59 and draws its shape.
+    ' The DeWitt row selects record 59, read beside the sorted name, and draws its shape.
     <Fact>
     Public Sub ShapesFromTableDrawsTheChosenCounty()
         Dim f As ShapesFromTable = Open(Of ShapesFromTable)()
@@ -190,7 +190,7 @@ Public Class LayerTests
         f.Close()
     End Sub
 
-    ' Job 23: image (world file: -76.715..-76.65, 42.815..42.865) under cased yellow roads; FE shows its middle 80 %; Print previews the map.
+    ' Image (world file: -76.715..-76.65, 42.815..42.865) under cased yellow roads; FE shows its middle 80 %; Print previews the map.
     <Fact>
     Public Sub ImageLayerShowsRoadsOverTheImageAndPrints()
         Dim f As ImageApp = Open(Of ImageApp)()

@@ -76,7 +76,7 @@ Public Class MiscTests
         Return Rectangle.FromLTRB(x0, y0, x1, y1)
     End Function
 
-    ' Job 29: each layer shows only inside its zoom range in miles, measured across the view at its latitude.
+    ' Each layer shows only inside its zoom range in miles, measured across the view at its latitude.
     <Fact>
     Public Sub ThresholdsBringEachLayerInAsTheMapZoomsIn()
         Dim f As BaseSampleApp = Open(Of BaseSampleApp)()
@@ -109,7 +109,7 @@ Public Class MiscTests
         f.Close()
     End Sub
 
-    ' Job 30: a tracked polygon is drawn after the states, a rectangle after the roads, an ellipse after all labels.
+    ' A tracked polygon is drawn after the states, a rectangle after the roads, an ellipse after all labels.
     <Fact>
     Public Sub MapEventsLayTrackedShapesBetweenTheLayers()
         Dim f As MapEvents = Open(Of MapEvents)()
@@ -135,7 +135,7 @@ Public Class MiscTests
         f.Close()
     End Sub
 
-    ' Job 31: the locator shows the main view as a box (a dot when tiny) and sets it; shapes go on both maps.
+    ' The locator shows the main view as a box (a dot when tiny) and sets it; shapes go on both maps.
     <Fact>
     Public Sub MapLocatorShowsAndMovesTheMainView()
         Dim f As MapLocatorApp = Open(Of MapLocatorApp)()
@@ -181,7 +181,7 @@ Public Class MiscTests
         Return {1, 2, 5, 10}.Any(Function(c) Math.Abs(n - c) < 0.015 * c)
     End Function
 
-    ' Job 32: measures beside the pointer while tracking, on the finished shapes, relabelled with the unit; the scale bar's units.
+    ' Measures beside the pointer while tracking, on the finished shapes, relabelled with the unit; the scale bar's units.
     <Fact>
     Public Sub TrackShapesShowTheirMeasuresInTheChosenUnits()
         Dim f As TrackShapesApp = Open(Of TrackShapesApp)()
@@ -202,7 +202,7 @@ Public Class MiscTests
         f.Close()
     End Sub
 
-    ' Job 33: Austin's layers; names, labels and more legend rows below 3.5 miles across; FE; Print's preview.
+    ' Austin's layers; names, labels and more legend rows below 3.5 miles across; FE; Print's preview.
     <Fact>
     Public Sub StreetMapShowsNamesBelowThreeAndAHalfMilesAndPrints()
         Dim f As StreetMapApp = Open(Of StreetMapApp)()

@@ -5,7 +5,7 @@ Public Class QueryTests
         Return bar.Panels(3).Text
     End Function
 
-    ' Job 24: a rectangle over counties 10-12 by 11-12 (cut into their neighbours), then Intersecting, then the cities.
+    ' A rectangle over counties 10-12 by 11-12 (cut into their neighbours), then Intersecting, then the cities.
     <Fact>
     Public Sub SpatialQuerySelectsByTrackedShapeRuleAndLayer()
         Dim form As SpatialQueriesApp = Open(Of SpatialQueriesApp)()
@@ -47,7 +47,7 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Job 25: schools within 5 miles of (-97.74, 30.17) are 7 (the next is 5.29 mi away to the south-east, 4.90 if
+    ' Schools within 5 miles of (-97.74, 30.17) are 7 (the next is 5.29 mi away to the south-east, 4.90 if
     ' degrees of latitude were taken as degrees of longitude), within 4 km 2.
     <Fact>
     Public Sub DistanceQuerySelectsWithinTypedDistanceInChosenUnit()
@@ -72,7 +72,7 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Job 26: 27 counties have 100000 < POP2001 < 500000.
+    ' 27 counties have 100000 < POP2001 < 500000.
     <Fact>
     Public Sub SqlQueryFillsGridSelectsCountiesAndCopiesTheMap()
         Dim form As SQLApp = Open(Of SQLApp)()
@@ -114,7 +114,7 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Job 27: a rectangle over columns 16-18, rows 10-13 meets 12 counties; 5 of them have 100000 < POP2001 < 500000.
+    ' A rectangle over columns 16-18, rows 10-13 meets 12 counties; 5 of them have 100000 < POP2001 < 500000.
     <Fact>
     Public Sub CombinationQuerySelectsCountiesMeetingConditionAndShape()
         Dim form As ComboQuery = Open(Of ComboQuery)()
@@ -129,7 +129,7 @@ Public Class QueryTests
         form.Close()
     End Sub
 
-    ' Job 28: shapes tracked are drawn and saved; Clear empties the map, Load draws them again, Delete removes the files.
+    ' Shapes tracked are drawn and saved; Clear empties the map, Load draws them again, Delete removes the files.
     <Fact>
     Public Sub XmlShapesSaveClearLoadAndDelete()
         Dim form As XMLShapesApp = Open(Of XMLShapesApp)()

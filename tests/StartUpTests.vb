@@ -1,4 +1,4 @@
-' Job 1: the menu opens and its links open their windows.
+' The menu opens and its links open their windows.
 Public Class StartUpTests
     ' Each visible link, clicked, shows its window as a modal dialog (closed again by a timer once shown); Close closes the menu.
     <Fact>
